@@ -14,8 +14,8 @@ Namespace ASP
             Me.hidStockable = __ctrl
             __ctrl.TemplateControl = Me
 
-            __ctrl.SetAttribute("type", "hidden")
-            __ctrl.SetAttribute("style", "width: 40%;")
+            CType(__ctrl, System.Web.UI.IAttributeAccessor).SetAttribute("type", "hidden")
+            CType(__ctrl, System.Web.UI.IAttributeAccessor).SetAttribute("style", "width: 40%;")
             __ctrl.ID = "hidStockable"
 
             Return __ctrl
@@ -70,9 +70,9 @@ Namespace ASP
             Me.div2 = __ctrl
             __ctrl.TemplateControl = Me
 
-            __ctrl.SetAttribute("class", "bedshift_popup_txt1")
+            CType(__ctrl, System.Web.UI.IAttributeAccessor).SetAttribute("class", "bedshift_popup_txt1")
             __ctrl.ID = "div2"
-            __ctrl.SetAttribute("style", "width: 100%;")
+            CType(__ctrl, System.Web.UI.IAttributeAccessor).SetAttribute("style", "width: 100%;")
 
             Dim __ctrl1 As System.Web.UI.WebControls.Label
             Dim __parser As System.Web.UI.IParserAccessor = CType(__ctrl, System.Web.UI.IParserAccessor)
@@ -98,7 +98,7 @@ Namespace ASP
             __ctrl.TemplateControl = Me
 
             __ctrl.ID = "DivStock"
-            __ctrl.SetAttribute("class", "FuctionButtonStyle")
+            CType(__ctrl, System.Web.UI.IAttributeAccessor).SetAttribute("class", "FuctionButtonStyle")
 
             Dim __parser As System.Web.UI.IParserAccessor = CType(__ctrl, System.Web.UI.IParserAccessor)
             __parser.AddParsedSubObject(New System.Web.UI.LiteralControl(vbCrLf & "                    <span class=""FKey"">F3</span> Stock Details" & vbCrLf & "                "))
@@ -117,10 +117,10 @@ Namespace ASP
             Me.lbltotissue = __ctrl
 
             __ctrl.ID = "lbltotissue"
-            __ctrl.SetAttribute("class", "lblRefundSumaryHdr RedBoxValue")
+            CType(__ctrl, System.Web.UI.IAttributeAccessor).SetAttribute("class", "lblRefundSumaryHdr RedBoxValue")
             ' The line break inside the style value is only whitespace to the browser, so every
             ' declaration still applies.
-            __ctrl.SetAttribute("style", "border-radius: 5px;" & Global.Microsoft.VisualBasic.ChrW(13) & Global.Microsoft.VisualBasic.ChrW(10) & "                                            overflow: hidden; margin-top: -5px; margin-l" &
+            CType(__ctrl, System.Web.UI.IAttributeAccessor).SetAttribute("style", "border-radius: 5px;" & Global.Microsoft.VisualBasic.ChrW(13) & Global.Microsoft.VisualBasic.ChrW(10) & "                                            overflow: hidden; margin-top: -5px; margin-l" &
                     "eft: 5px;")
 
             Dim __parser As System.Web.UI.IParserAccessor = CType(__ctrl, System.Web.UI.IParserAccessor)
@@ -140,8 +140,8 @@ Namespace ASP
             __ctrl = New System.Web.UI.HtmlControls.HtmlGenericControl("div")
             __ctrl.TemplateControl = Me
 
-            __ctrl.SetAttribute("class", "bedshift_popup_txt2")
-            __ctrl.SetAttribute("style", "border: none;")
+            CType(__ctrl, System.Web.UI.IAttributeAccessor).SetAttribute("class", "bedshift_popup_txt2")
+            CType(__ctrl, System.Web.UI.IAttributeAccessor).SetAttribute("style", "border: none;")
 
             Dim __ctrl1 As System.Web.UI.HtmlControls.HtmlGenericControl
             Dim __parser As System.Web.UI.IParserAccessor = CType(__ctrl, System.Web.UI.IParserAccessor)
@@ -166,8 +166,8 @@ Namespace ASP
             Me.lblamount = __ctrl
 
             __ctrl.ID = "lblamount"
-            __ctrl.SetAttribute("class", "lblRefundSumaryHdr RedBoxValue")
-            __ctrl.SetAttribute("style", "border-radius: 5px;" & Global.Microsoft.VisualBasic.ChrW(13) & Global.Microsoft.VisualBasic.ChrW(10) & "                                            overflow: hidden; margin-top: -5px; margin-l" &
+            CType(__ctrl, System.Web.UI.IAttributeAccessor).SetAttribute("class", "lblRefundSumaryHdr RedBoxValue")
+            CType(__ctrl, System.Web.UI.IAttributeAccessor).SetAttribute("style", "border-radius: 5px;" & Global.Microsoft.VisualBasic.ChrW(13) & Global.Microsoft.VisualBasic.ChrW(10) & "                                            overflow: hidden; margin-top: -5px; margin-l" &
                     "eft: 5px;")
 
             Dim __parser As System.Web.UI.IParserAccessor = CType(__ctrl, System.Web.UI.IParserAccessor)
@@ -187,8 +187,8 @@ Namespace ASP
             __ctrl = New System.Web.UI.HtmlControls.HtmlGenericControl("div")
             __ctrl.TemplateControl = Me
 
-            __ctrl.SetAttribute("class", "bedshift_popup_txt2")
-            __ctrl.SetAttribute("style", "border: none;")
+            CType(__ctrl, System.Web.UI.IAttributeAccessor).SetAttribute("class", "bedshift_popup_txt2")
+            CType(__ctrl, System.Web.UI.IAttributeAccessor).SetAttribute("style", "border: none;")
 
             Dim __ctrl1 As System.Web.UI.HtmlControls.HtmlGenericControl
             Dim __parser As System.Web.UI.IParserAccessor = CType(__ctrl, System.Web.UI.IParserAccessor)
@@ -213,7 +213,7 @@ Namespace ASP
             Me.hidSicSlno = __ctrl
             __ctrl.TemplateControl = Me
 
-            __ctrl.SetAttribute("type", "hidden")
+            CType(__ctrl, System.Web.UI.IAttributeAccessor).SetAttribute("type", "hidden")
             __ctrl.ID = "hidSicSlno"
 
             Return __ctrl
@@ -229,7 +229,7 @@ Namespace ASP
             __ctrl = New System.Web.UI.HtmlControls.HtmlInputHidden()
             Me.hdnMode = __ctrl
 
-            __ctrl.SetAttribute("type", "hidden")
+            CType(__ctrl, System.Web.UI.IAttributeAccessor).SetAttribute("type", "hidden")
             __ctrl.ID = "hdnMode"
 
             Return __ctrl
@@ -313,12 +313,12 @@ Namespace ASP
             __ctrl = New System.Web.UI.HtmlControls.HtmlInputHidden()
             __ctrl.TemplateControl = Me
 
-            __ctrl.SetAttribute("type", "hidden")
+            CType(__ctrl, System.Web.UI.IAttributeAccessor).SetAttribute("type", "hidden")
             ' Every row gets the same ID, but the RepeaterItem is a naming container, so the
             ' rendered ids still differ per row. HiddenID is the only class on these hidden
             ' fields, so a lookup by that class finds this field alone.
             __ctrl.ID = "hiditemitcode"
-            __ctrl.SetAttribute("class", "HiddenID")
+            CType(__ctrl, System.Web.UI.IAttributeAccessor).SetAttribute("class", "HiddenID")
             AddHandler __ctrl.DataBinding, AddressOf Me.__DataBinding__control17
 
             Return __ctrl
@@ -347,7 +347,7 @@ Namespace ASP
             __ctrl = New System.Web.UI.HtmlControls.HtmlInputHidden()
             __ctrl.TemplateControl = Me
 
-            __ctrl.SetAttribute("type", "hidden")
+            CType(__ctrl, System.Web.UI.IAttributeAccessor).SetAttribute("type", "hidden")
             __ctrl.ID = "hiditemitcdesc"
             AddHandler __ctrl.DataBinding, AddressOf Me.__DataBinding__control18
 
@@ -410,7 +410,7 @@ Namespace ASP
             __ctrl = New System.Web.UI.HtmlControls.HtmlInputHidden()
             __ctrl.TemplateControl = Me
 
-            __ctrl.SetAttribute("type", "hidden")
+            CType(__ctrl, System.Web.UI.IAttributeAccessor).SetAttribute("type", "hidden")
             __ctrl.ID = "hiditembatchno"
             AddHandler __ctrl.DataBinding, AddressOf Me.__DataBinding__control20
 
@@ -441,7 +441,7 @@ Namespace ASP
             __ctrl = New System.Web.UI.HtmlControls.HtmlInputHidden()
             __ctrl.TemplateControl = Me
 
-            __ctrl.SetAttribute("type", "hidden")
+            CType(__ctrl, System.Web.UI.IAttributeAccessor).SetAttribute("type", "hidden")
             __ctrl.ID = "hidbatchview"
             AddHandler __ctrl.DataBinding, AddressOf Me.__DataBinding__control21
 
@@ -503,7 +503,7 @@ Namespace ASP
             __ctrl = New System.Web.UI.HtmlControls.HtmlInputHidden()
             __ctrl.TemplateControl = Me
 
-            __ctrl.SetAttribute("type", "hidden")
+            CType(__ctrl, System.Web.UI.IAttributeAccessor).SetAttribute("type", "hidden")
             __ctrl.ID = "hdnMedUnit"
             AddHandler __ctrl.DataBinding, AddressOf Me.__DataBinding__control23
 
@@ -567,7 +567,7 @@ Namespace ASP
             __ctrl = New System.Web.UI.HtmlControls.HtmlInputHidden()
             __ctrl.TemplateControl = Me
 
-            __ctrl.SetAttribute("type", "hidden")
+            CType(__ctrl, System.Web.UI.IAttributeAccessor).SetAttribute("type", "hidden")
             __ctrl.ID = "hiditemqty"
             AddHandler __ctrl.DataBinding, AddressOf Me.__DataBinding__control25
 
@@ -632,7 +632,7 @@ Namespace ASP
             __ctrl = New System.Web.UI.HtmlControls.HtmlInputHidden()
             __ctrl.TemplateControl = Me
 
-            __ctrl.SetAttribute("type", "hidden")
+            CType(__ctrl, System.Web.UI.IAttributeAccessor).SetAttribute("type", "hidden")
             __ctrl.ID = "hdnMedUnitQty"
             AddHandler __ctrl.DataBinding, AddressOf Me.__DataBinding__control27
 
