@@ -201,7 +201,7 @@ Partial Public Class pharmacystore_directstoreissue_aspx
         divremarks = div
         div.ID = "divremarks"
         CType(div, System.Web.UI.IAttributeAccessor).SetAttribute("class", "divremarks")
-        CType(div, System.Web.UI.IAttributeAccessor).SetAttribute("style", "height: 112px; display: none;" & vbCrLf & "                        line-height: 28px; width: 312px; display: none; border-style: ridge; background-color: White;" & vbCrLf & "                        width: 500px; overflow: hidden;")
+        CType(div, System.Web.UI.IAttributeAccessor).SetAttribute("style", "height: 112px;" & vbCrLf & "                        line-height: 28px; display: none; border-style: ridge; background-color: White;" & vbCrLf & "                        width: 500px; overflow: hidden;")
         Dim cancelLabel As System.Web.UI.HtmlControls.HtmlGenericControl
         Dim parser As System.Web.UI.IParserAccessor = div
         parser.AddParsedSubObject(New System.Web.UI.LiteralControl(vbCrLf & "                        <div style=""color: Black; margin-left: 15px; margin-right: 10px;"">" & vbCrLf & "                            "))

@@ -5,6 +5,7 @@ Imports System.Web.UI.WebControls
 Namespace ASP
     Partial Public Class pharmacystore_directstoreissue_aspx
         Inherits Global.PharmacyStore_DirectStoreIssue
+        Implements System.Web.SessionState.IRequiresSessionState
 
         Private Shared __initialized As Boolean
 
