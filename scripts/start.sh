@@ -22,7 +22,7 @@ fi
 
 # PostgreSQL, with the role, the database, the schema and the seed made once.
 read -r pgver pgcluster < <(pg_lsclusters -h | head -n 1 | awk '{print $1, $2}')
-pg_ctlcluster "$pgver" "$pgcluster" start 2>/dev/null || true
+pg_ctlcluster "$pgver" "$pgcluster" start </dev/null >/dev/null 2>&1 || true
 sql() { su postgres -c "psql -tAq -c \"$1\""; }
 [ "$(sql "SELECT 1 FROM pg_roles WHERE rolname = 'mediware'")" = 1 ] || sql "CREATE ROLE mediware LOGIN PASSWORD 'mediware'"
 if [ "$(sql "SELECT 1 FROM pg_database WHERE datname = 'mediware'")" != 1 ]; then
@@ -34,7 +34,7 @@ dotnet build src/App.vbproj -nologo -v q
 
 # FastCGI Mono serving site/, and nginx passing every request to it.
 pkill -f "fastcgi-mono-server4 .*tcp:127.0.0.1:$FCGI_PORT" || true
-[ -f "$RUN/nginx.pid" ] && nginx -c "$RUN/nginx.conf" -s stop 2>/dev/null || true
+[ -f "$RUN/nginx.pid" ] && nginx -c "$RUN/nginx.conf" -s stop >/dev/null 2>&1 || true
 sleep 1
 cat > "$RUN/nginx.conf" <<CONF
 worker_processes 1;
@@ -57,8 +57,8 @@ http {
 }
 CONF
 (cd site && MONO_IOMAP=all nohup fastcgi-mono-server4 /applications=/:"$ROOT/site/" /socket=tcp:127.0.0.1:$FCGI_PORT \
-    > "$RUN/fastcgi.log" 2>&1 &)
-nginx -c "$RUN/nginx.conf"
+    </dev/null > "$RUN/fastcgi.log" 2>&1 &)
+nginx -c "$RUN/nginx.conf" </dev/null >/dev/null 2>&1
 URL="http://127.0.0.1:$PORT/PharmacyStore/DirectStoreIssue.aspx"
 for _ in $(seq 60); do
     curl -s -o /dev/null "$URL" && break
