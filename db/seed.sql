@@ -4,8 +4,8 @@ INSERT INTO hospital VALUES ('H01', 'City General Hospital'), ('H02', 'Riverside
 INSERT INTO hospital_settings VALUES (false);
 INSERT INTO inventory_settings VALUES (2, 2);
 INSERT INTO store_counter VALUES
-    ('ST01', 'Main Pharmacy Store', 'H01', 'N', 'N', 'P', 'Y', 'Y', 'N', 0),
-    ('ST02', 'Surgical Store', 'H01', 'N', 'N', 'P', 'Y', 'Y', 'N', 0);
+    ('ST01', 'Main Pharmacy Store', 'H01', 'N', 'N', 'P', 'Y', 'Y', 'N', 2),
+    ('ST02', 'Surgical Store', 'H01', 'N', 'N', 'P', 'Y', 'Y', 'N', 2);
 INSERT INTO common_parameters VALUES ('ST01', 'H01', 'Y');
 INSERT INTO mandatory_field VALUES ('PS', 'STOREISSUE', 'SIC_RECVDBY');
 INSERT INTO app_user VALUES ('U01', 'Anita Rao', 'H01', 'ST01'), ('U02', 'Ben Thomas', 'H01', 'ST01');
