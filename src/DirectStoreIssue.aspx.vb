@@ -562,7 +562,9 @@ Partial Public Class PharmacyStore_DirectStoreIssue
                                 dr("IT_CODE") = CType(.Items(i).FindControl("hiditemitcode"), HtmlInputHidden).Value
                                 dr("ITC_DESC") = CType(.Items(i).FindControl("hiditemitcdesc"), HtmlInputHidden).Value
                                 dr("ITC_BATCH") = CType(.Items(i).FindControl("hiditembatchno"), HtmlInputHidden).Value
+                                dr("BATCHVIEW") = CType(.Items(i).FindControl("hidbatchview"), HtmlInputHidden).Value
                                 dr("ITD_EXPDT") = CType(.Items(i).FindControl("hiditemexpdt"), HtmlInputHidden).Value
+                                dr("EXPIRYVIEW") = CType(.Items(i).FindControl("hidexpiryview"), HtmlInputHidden).Value
                                 dr("ITN_QTY") = CType(.Items(i).FindControl("hiditemqty"), HtmlInputHidden).Value
                                 dr("SU_CODE") = CType(.Items(i).FindControl("hiditemsucode"), HtmlInputHidden).Value
                                 dr("ITNBATCH_QTY") = CType(.Items(i).FindControl("hiditembatchqty"), HtmlInputHidden).Value
@@ -683,6 +685,9 @@ Partial Public Class PharmacyStore_DirectStoreIssue
             If CDbl(CType(e.Item.FindControl("hidRemoved"), HtmlInputHidden).Value) = 1 Then
                 e.Item.Visible = False
             End If
+        ElseIf e.Item.ItemType = ListItemType.Footer AndAlso CType(e.Item.FindControl("Sel_Unit"), HtmlSelect).Items.Count = 0 Then
+            ' Mono's HtmlSelect empties its items on DataBind (ASP.NET keeps them): put No./Pack/Box back.
+            CType(e.Item.FindControl("Sel_Unit"), HtmlSelect).Items.AddRange({New ListItem("No.", "N"), New ListItem("Pack", "S"), New ListItem("Box", "B")})
         End If
     End Sub
 #End Region
