@@ -1,0 +1,162 @@
+Imports System.Text.RegularExpressions
+
+''' <summary>
+''' Each job of the page, posted as the browser posts it.
+''' </summary>
+Public Class IssueJobTests
+    Private Shared Function PageWithRow(ByVal batchNo As String, ByVal qty As String, ByVal unit As String) As IssuePage
+        Dim page As New IssuePage()
+        page.ChooseOutlet("OU02")
+        page.ChooseBatch("I001", batchNo, qty, unit)
+        page.AddRow()
+        Return page
+    End Function
+
+    Private Shared Function SavedIssue() As String
+        Dim page As IssuePage = PageWithRow("B102", "2", "S")
+        page.Fields("txtReceivedBy") = "Nurse Mary"
+        page.PostBack("btSavenew", "Save[Alt + S]")
+        Return page.Fields("hidSicSlno")
+    End Function
+
+    <Fact>
+    Public Sub AddRowShowsTheRowWithItsUnitAndTotalsOnRate()
+        Dim page As IssuePage = PageWithRow("B102", "2", "S")
+        Assert.Empty(page.Messages())
+        Assert.Equal({"B102"}, page.Rows("hiditembatchno"))
+        Assert.Equal({"20.00"}, page.Rows("hdnMedUnitQty"))
+        Assert.Matches("class=""highlightTR"">\s*Pack\s*<", page.Html)
+        Assert.Equal("20", page.Text("lbltotissue"))
+        Assert.Equal("36.00", page.Text("lblamount"))
+        Assert.Contains("<option value=""B"">Box</option>", page.Html)
+    End Sub
+
+    <Theory>
+    <InlineData("N", "5", "5.00")>
+    <InlineData("S", "2", "20.00")>
+    <InlineData("B", "1", "100.00")>
+    Public Sub QuantityInUnitsFollowsTheUnit(ByVal unit As String, ByVal qty As String, ByVal units As String)
+        Assert.Equal({units}, PageWithRow("B102", qty, unit).Rows("hdnMedUnitQty"))
+    End Sub
+
+    <Fact>
+    Public Sub TotalAmountIsOnMrpWhenTheStoreSaysSo()
+        Database.Table("UPDATE store_counter SET psc_siamt = 'M' WHERE psc_code = 'ST01'")
+        Try
+            Assert.Equal("50.00", PageWithRow("B102", "2", "S").Text("lblamount"))
+        Finally
+            Database.Table("UPDATE store_counter SET psc_siamt = 'P' WHERE psc_code = 'ST01'")
+        End Try
+    End Sub
+
+    <Fact>
+    Public Sub RowWithoutBatchIsSplitOverBatchesInStockOldestExpiryFirst()
+        Dim page As New IssuePage()
+        page.ChooseOutlet("OU02")
+        page.ChooseBatch("I001", "B102", "60", "N")
+        page.Footer("hidFooterBatchCode") = ""
+        page.Footer("hidFooterBatchCodeView") = ""
+        page.AddRow()
+        Assert.Contains("$('#btSplitByBatch').trigger('click');", page.Html)
+        page.PostBack("btSplitByBatch")
+        Dim stock As Decimal = CDec(Database.Scalar("SELECT itn_qty FROM store_stock WHERE psc_code = 'ST01' AND itc_batchno = 'B101'"))
+        Assert.Equal({"B101", "B102"}, page.Rows("hiditembatchno"))
+        Assert.Equal({stock.ToString("0"), (60 - stock).ToString("0")}, page.Rows("hiditemqty"))
+        Assert.Equal("60", page.Text("lbltotissue"))
+    End Sub
+
+    <Fact>
+    Public Sub SplitWithoutStockSaysSo()
+        Dim page As New IssuePage()
+        page.ChooseOutlet("OU02")
+        page.ChooseBatch("I001", "B102", "5", "N")
+        page.Footer("hidFooterItemCode") = "I999"
+        page.PostBack("btSplitByBatch")
+        Assert.Equal({"Stock is not available"}, page.Messages())
+    End Sub
+
+    <Fact>
+    Public Sub EditedRowIsAddedBackInItsPlace()
+        Dim page As IssuePage = PageWithRow("B102", "2", "S")
+        page.ChooseBatch("I002", "A201", "1", "N")
+        page.AddRow()
+        page.PostBack("RptDirectIssue$ctl01$ImageButton1", Nothing)
+        Assert.Equal("B102", page.Footer("hidFooterBatchCode"))
+        page.Footer("txtFooterQty") = "3"
+        page.AddRow()
+        Assert.Equal({"B102", "A201"}, page.Rows("hiditembatchno"))
+        Assert.Equal({"30.00", "1.00"}, page.Rows("hdnMedUnitQty"))
+        Assert.Equal("31", page.Text("lbltotissue"))
+    End Sub
+
+    <Fact>
+    Public Sub DeletedRowLeavesTheOthersAndTheTotals()
+        Dim page As IssuePage = PageWithRow("B102", "2", "S")
+        page.ChooseBatch("I002", "A201", "1", "N")
+        page.AddRow()
+        page.PostBack("RptDirectIssue$ctl01$imgDelete", Nothing)
+        Assert.Equal({"A201"}, page.Rows("hiditembatchno"))
+        Assert.Equal({"A201"}, page.Rows("hidbatchview"))
+        Assert.Equal("1", page.Text("lbltotissue"))
+        Assert.Equal("3.20", page.Text("lblamount"))
+    End Sub
+
+    <Fact>
+    Public Sub ClearEmptiesTheFooter()
+        Dim page As New IssuePage()
+        page.ChooseBatch("I001", "B102", "2", "S")
+        page.PostBack(page.FooterPrefix & "imgbtnclear", Nothing)
+        Assert.Equal("", page.Footer("txtFooterItemDesc"))
+        Assert.Equal("", page.Footer("hidFooterItemCode"))
+        Assert.Equal("", page.Footer("txtFooterQty"))
+        Assert.Equal("0", page.Text("lblQtyinPack"))
+    End Sub
+
+    <Fact>
+    Public Sub SaveStoresTheIssueItsLinesAndTheStockMovement()
+        Dim before As Decimal = CDec(Database.Scalar("SELECT itn_qty FROM store_stock WHERE psc_code = 'ST01' AND itc_batchno = 'B102'"))
+        Dim page As IssuePage = PageWithRow("B102", "2", "S")
+        page.Fields("txtReceivedBy") = "Nurse Mary"
+        page.PostBack("btSavenew", "Save[Alt + S]")
+        Dim slno As String = page.Fields("hidSicSlno")
+        Assert.Equal({"Data Saved Successfully"}, page.Messages())
+        Assert.Matches("^SI\d{8}$", slno)
+        Assert.Contains(slno, page.Text("divIssueNo"))
+        Dim issue As DataRow = Database.Row("SELECT ou_code, sic_recvdby, sin_amount, sic_mark, sic_cancel FROM store_issue WHERE sic_slno = @p0", slno)
+        Assert.Equal({"OU02", "Nurse Mary", "36.00", "N", "N"}, issue.ItemArray.Select(Function(v) Convert.ToString(v, Globalization.CultureInfo.InvariantCulture)))
+        Dim line As DataRow = Database.Row("SELECT itc_batchno, sin_qty, sic_uomtype, sin_uomqty FROM store_issue_detail WHERE sic_slno = @p0", slno)
+        Assert.Equal({"B102", "20.00", "S", "2.00"}, line.ItemArray.Select(Function(v) Convert.ToString(v, Globalization.CultureInfo.InvariantCulture)))
+        Assert.Equal(before - 20, CDec(Database.Scalar("SELECT itn_qty FROM store_stock WHERE psc_code = 'ST01' AND itc_batchno = 'B102'")))
+        Assert.Equal(0L, CLng(Database.Scalar("SELECT count(*) FROM outlet_stock WHERE ou_code = 'OU02'")))
+    End Sub
+
+    <Fact>
+    Public Sub SavedIssueIsShownWithItsLinesAndCancelledWithStatusY()
+        Dim slno As String = SavedIssue()
+        Dim page As New IssuePage(query:="?SlNo=" & slno)
+        Assert.Contains(slno, page.Text("divIssueNo"))
+        Assert.Equal("Anita Rao", page.Fields("txtIssuedBy"))
+        Assert.Equal("Nurse Mary", page.Fields("txtReceivedBy"))
+        Assert.Equal("Ward 3 Nursing Station", page.Fields("txtOutlet"))
+        Assert.Equal("36.00", page.Text("lblamount"))
+        Assert.Equal(1, Regex.Matches(page.Html, "name=""RptItemDetailss\$ctl\d+\$hidBatchNo""").Count)
+        Assert.DoesNotMatch("id=""btnEntryCancel""[^>]*disabled", page.Html)
+        Assert.DoesNotMatch("id=""btnPrint""[^>]*disabled", page.Html)
+        Assert.DoesNotContain("<b>Cancelled</b>", page.Html)
+        Assert.Contains("<b>Cancelled</b>", New IssuePage(query:="?SlNo=" & slno & "&status=Y").Html)
+        Assert.Matches("id=""btnPrint""[^>]*disabled", New IssuePage("U02", "?SlNo=" & slno).Html)
+    End Sub
+
+    <Fact>
+    Public Sub DeletingASavedIssueCancelsItAndReturnsTheStock()
+        Dim slno As String = SavedIssue()
+        Dim before As Decimal = CDec(Database.Scalar("SELECT itn_qty FROM store_stock WHERE psc_code = 'ST01' AND itc_batchno = 'B102'"))
+        Dim page As New IssuePage(query:="?SlNo=" & slno)
+        page.Fields("hdnremark") = "wrong outlet"
+        page.PostBack("btndelete", " Delete [Alt+L] ", "?SlNo=" & slno)
+        Assert.Equal({"Data Deleted Successfully"}, page.Messages())
+        Assert.Contains("<b>Cancelled</b>", page.Html)
+        Assert.Equal({"Y", "wrong outlet"}, Database.Row("SELECT sic_cancel, sic_cancelreason FROM store_issue WHERE sic_slno = @p0", slno).ItemArray)
+        Assert.Equal(before + 20, CDec(Database.Scalar("SELECT itn_qty FROM store_stock WHERE psc_code = 'ST01' AND itc_batchno = 'B102'")))
+    End Sub
+End Class
