@@ -115,6 +115,8 @@ Public Class IssueJobTests
     <Fact>
     Public Sub SaveStoresTheIssueItsLinesAndTheStockMovement()
         Dim before As Decimal = CDec(Database.Scalar("SELECT itn_qty FROM store_stock WHERE psc_code = 'ST01' AND itc_batchno = 'B102'"))
+        Dim outletStock As String = "SELECT coalesce(sum(itn_qoh), 0) FROM outlet_stock WHERE ou_code = 'OU02'"
+        Dim outletBefore As Object = Database.Scalar(outletStock)
         Dim page As IssuePage = PageWithRow("B102", "2", "S")
         page.Fields("txtReceivedBy") = "Nurse Mary"
         page.PostBack("btSavenew", "Save[Alt + S]")
@@ -127,7 +129,7 @@ Public Class IssueJobTests
         Dim line As DataRow = Database.Row("SELECT itc_batchno, sin_qty, sic_uomtype, sin_uomqty FROM store_issue_detail WHERE sic_slno = @p0", slno)
         Assert.Equal({"B102", "20.00", "S", "2.00"}, line.ItemArray.Select(Function(v) Convert.ToString(v, Globalization.CultureInfo.InvariantCulture)))
         Assert.Equal(before - 20, CDec(Database.Scalar("SELECT itn_qty FROM store_stock WHERE psc_code = 'ST01' AND itc_batchno = 'B102'")))
-        Assert.Equal(0L, CLng(Database.Scalar("SELECT count(*) FROM outlet_stock WHERE ou_code = 'OU02'")))
+        Assert.Equal(outletBefore, Database.Scalar(outletStock))
     End Sub
 
     <Fact>

@@ -28,6 +28,14 @@ Public Class PageClient
     End Function
 
     ''' <summary>
+    ''' Calls one of the page's page methods with a JSON body, as the page's script does.
+    ''' </summary>
+    Public Function CallPageMethod(ByVal method As String, ByVal json As String) As String
+        Dim body As New StringContent(json, Text.Encoding.UTF8, "application/json")
+        Return _client.PostAsync(PagePath & "/" & method, body).Result.Content.ReadAsStringAsync().Result
+    End Function
+
+    ''' <summary>
     ''' Signs in as the seed's user through the sign-in stand-in.
     ''' </summary>
     Public Sub SignIn(ByVal userCode As String)
