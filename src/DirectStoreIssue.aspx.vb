@@ -610,11 +610,11 @@ Partial Public Class PharmacyStore_DirectStoreIssue
                         For Each dr1 As DataRow In dt.Select("[REMOVED]<>1")
                             If AmountOn = "P" Then
                                 totAmount = FormatNumber(totAmount, HonAmtDecimal, , , TriState.True)
-                                totAmount = totAmount + (FormatNumber(CDbl(dr1("ITN_QTY")), QtyDecimal, , , TriState.True) * FormatNumber(CDbl(dr1("ITN_PRATE")), InveDecimal, , , TriState.True))
+                                totAmount = totAmount + (FormatNumber(CDbl(dr1("UnitQty")), QtyDecimal, , , TriState.True) * FormatNumber(CDbl(dr1("ITN_PRATE")), InveDecimal, , , TriState.True))
                             Else
-                                totAmount = totAmount + (FormatNumber(CDbl(dr1("ITN_QTY")), QtyDecimal, , , TriState.True) * FormatNumber(CDbl(dr1("ITN_MRPRATE")), QtyDecimal, , , TriState.True))
+                                totAmount = totAmount + (FormatNumber(CDbl(dr1("UnitQty")), QtyDecimal, , , TriState.True) * FormatNumber(CDbl(dr1("ITN_MRPRATE")), QtyDecimal, , , TriState.True))
                             End If
-                            totqty = totqty + CDbl(dr1("ITN_QTY"))
+                            totqty = totqty + CDbl(dr1("UnitQty"))
                         Next
                         netamount = totAmount + lblTaxTotal
                         lblamount.InnerText = FormatNumber(totAmount, QtyDecimal, , , TriState.True)

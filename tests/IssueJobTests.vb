@@ -7,7 +7,7 @@ Public Class IssueJobTests
     Private Shared Function PageWithRow(ByVal batchNo As String, ByVal qty As String, ByVal unit As String) As IssuePage
         Dim page As New IssuePage()
         page.ChooseOutlet("OU02")
-        page.ChooseBatch("I001", batchNo, qty, unit)
+        page.ChooseBatch(If(batchNo = "A201", "I002", "I001"), batchNo, qty, unit)
         page.AddRow()
         Return page
     End Function
@@ -91,14 +91,14 @@ Public Class IssueJobTests
 
     <Fact>
     Public Sub DeletedRowLeavesTheOthersAndTheTotals()
-        Dim page As IssuePage = PageWithRow("B102", "2", "S")
-        page.ChooseBatch("I002", "A201", "1", "N")
+        Dim page As IssuePage = PageWithRow("A201", "1", "N")
+        page.ChooseBatch("I001", "B102", "2", "S")
         page.AddRow()
         page.PostBack("RptDirectIssue$ctl01$imgDelete", Nothing)
-        Assert.Equal({"A201"}, page.Rows("hiditembatchno"))
-        Assert.Equal({"A201"}, page.Rows("hidbatchview"))
-        Assert.Equal("1", page.Text("lbltotissue"))
-        Assert.Equal("3.20", page.Text("lblamount"))
+        Assert.Equal({"B102"}, page.Rows("hiditembatchno"))
+        Assert.Equal({"B102"}, page.Rows("hidbatchview"))
+        Assert.Equal("20", page.Text("lbltotissue"))
+        Assert.Equal("36.00", page.Text("lblamount"))
     End Sub
 
     <Fact>
