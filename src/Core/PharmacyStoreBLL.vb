@@ -36,13 +36,42 @@ Namespace Cylaza.Mediware.CAS.Core
         End Function
 
         ''' <summary>
-        ''' The item's batches in the store, oldest expiry first.
+        ''' The item's batches in the store whose number starts with strBatchNo, oldest expiry first.
         ''' </summary>
         Public Function GetBatchDetails(ByVal strBatchNo As String, ByVal strItCode As String, ByVal strStCode As String, ByVal strWord As String) As DataTable
             Return DataAccess.Table("SELECT s.it_code, s.itc_batchno, s.itd_expdate, s.itn_qty, s.itc_doctype, s.itc_docno, s.itd_docdt, s.itc_slno, s.itn_prate, s.itc_purtype, s.itc_mrptype, s.itn_mrp, s.itn_originalmrp," &
                                     " i.itn_strip, i.itn_pack, i.su_code, i.tx_code, i.pdn_barcode, c.mcc_stockable, c.mcc_batchrqd, t.txn_salper" &
                                     " FROM store_stock s JOIN item i ON i.it_code = s.it_code JOIN category c ON c.mcc_code = i.mcc_code JOIN tax t ON t.tx_code = i.tx_code" &
-                                    " WHERE s.it_code = @p0 AND s.psc_code = @p1 ORDER BY s.itd_expdate, s.itc_docno, s.itc_slno", strItCode, strStCode)
+                                    " WHERE s.it_code = @p0 AND s.psc_code = @p1 AND s.itc_batchno LIKE @p2 || '%' ORDER BY s.itd_expdate, s.itc_docno, s.itc_slno", strItCode, strStCode, strBatchNo)
+        End Function
+
+        ''' <summary>
+        ''' The hospital's outlets whose name starts with the word.
+        ''' </summary>
+        Public Function GetOutletList(ByVal strWord As String, ByVal strHoCode As String) As DataTable
+            Return DataAccess.Table("SELECT ou_code, ouc_desc, ouc_stock, ouc_type, ouc_tranclinic FROM outlet WHERE mh_code = @p0 AND upper(ouc_desc) LIKE @p1 || '%' ORDER BY ouc_desc", strHoCode, strWord)
+        End Function
+
+        ''' <summary>
+        ''' The items whose name starts with the word and that the store holds, with their stock (ITN_QOH).
+        ''' </summary>
+        Public Function GetMedicineList(ByVal strWord As String, ByVal strStCode As String) As DataTable
+            Return DataAccess.Table(MedicineSql("", "") & " GROUP BY i.it_code, c.mcc_code, t.tx_code ORDER BY i.itc_desc", strWord, strStCode)
+        End Function
+
+        ''' <summary>
+        ''' As GetMedicineList, each item with its in-date batch of the oldest expiry.
+        ''' </summary>
+        Public Function GetMedicineSingleBatchDetails(ByVal strWord As String, ByVal strStCode As String) As DataTable
+            Return DataAccess.Table(MedicineSql("DISTINCT ON (i.itc_desc, i.it_code) ", ", s.itc_batchno, s.itd_expdate, s.itn_qty, s.itc_doctype, s.itc_docno, s.itd_docdt, s.itc_slno, s.itn_prate, s.itc_purtype, s.itc_mrptype, s.itn_mrp, s.itn_originalmrp") &
+                                    " AND s.itd_expdate >= current_date ORDER BY i.itc_desc, i.it_code, s.itd_expdate", strWord, strStCode)
+        End Function
+
+        Private Shared Function MedicineSql(ByVal strDistinct As String, ByVal strBatchColumns As String) As String
+            Return "SELECT " & strDistinct & "i.it_code, i.itc_desc, i.itn_strip, i.itn_pack, i.su_code, i.tx_code, i.pdn_barcode, c.mcc_batchrqd, c.mcc_stockable, t.txn_salper," &
+                   " (SELECT sum(q.itn_qty) FROM store_stock q WHERE q.psc_code = @p1 AND q.it_code = i.it_code) AS itn_qoh" & strBatchColumns &
+                   " FROM item i JOIN category c ON c.mcc_code = i.mcc_code JOIN tax t ON t.tx_code = i.tx_code JOIN store_stock s ON s.it_code = i.it_code AND s.psc_code = @p1" &
+                   " WHERE upper(i.itc_desc) LIKE @p0 || '%' AND s.itn_qty > 0"
         End Function
 
         ''' <summary>
