@@ -56,8 +56,8 @@ http {
     }
 }
 CONF
-(cd site && MONO_IOMAP=all nohup fastcgi-mono-server4 /applications=/:"$ROOT/site/" /socket=tcp:127.0.0.1:$FCGI_PORT \
-    </dev/null > "$RUN/fastcgi.log" 2>&1 &)
+(cd site && MONO_IOMAP=all exec nohup fastcgi-mono-server4 /applications=/:"$ROOT/site/" /socket=tcp:127.0.0.1:$FCGI_PORT) \
+    </dev/null > "$RUN/fastcgi.log" 2>&1 &
 nginx -c "$RUN/nginx.conf" </dev/null >/dev/null 2>&1
 URL="http://127.0.0.1:$PORT/PharmacyStore/DirectStoreIssue.aspx"
 for _ in $(seq 60); do
