@@ -12,6 +12,16 @@ Public Class IssueJobTests
         Return page
     End Function
 
+    ''' <summary>
+    ''' A201, 1 No., then B102, 2 Packs.
+    ''' </summary>
+    Private Shared Function PageWithTwoRows() As IssuePage
+        Dim page As IssuePage = PageWithRow("A201", "1", "N")
+        page.ChooseBatch("I001", "B102", "2", "S")
+        page.AddRow()
+        Return page
+    End Function
+
     Private Shared Function SavedIssue() As String
         Dim page As IssuePage = PageWithRow("B102", "2", "S")
         page.Fields("txtReceivedBy") = "Nurse Mary"
@@ -77,23 +87,19 @@ Public Class IssueJobTests
 
     <Fact>
     Public Sub EditedRowIsAddedBackInItsPlace()
-        Dim page As IssuePage = PageWithRow("B102", "2", "S")
-        page.ChooseBatch("I002", "A201", "1", "N")
-        page.AddRow()
-        page.PostBack("RptDirectIssue$ctl01$ImageButton1", Nothing)
+        Dim page As IssuePage = PageWithTwoRows()
+        page.PostBack("RptDirectIssue$ctl02$ImageButton1", Nothing)
         Assert.Equal("B102", page.Footer("hidFooterBatchCode"))
         page.Footer("txtFooterQty") = "3"
         page.AddRow()
-        Assert.Equal({"B102", "A201"}, page.Rows("hiditembatchno"))
-        Assert.Equal({"30.00", "1.00"}, page.Rows("hdnMedUnitQty"))
+        Assert.Equal({"A201", "B102"}, page.Rows("hiditembatchno"))
+        Assert.Equal({"1.00", "30.00"}, page.Rows("hdnMedUnitQty"))
         Assert.Equal("31", page.Text("lbltotissue"))
     End Sub
 
     <Fact>
     Public Sub DeletedRowLeavesTheOthersAndTheTotals()
-        Dim page As IssuePage = PageWithRow("A201", "1", "N")
-        page.ChooseBatch("I001", "B102", "2", "S")
-        page.AddRow()
+        Dim page As IssuePage = PageWithTwoRows()
         page.PostBack("RptDirectIssue$ctl01$imgDelete", Nothing)
         Assert.Equal({"B102"}, page.Rows("hiditembatchno"))
         Assert.Equal({"B102"}, page.Rows("hidbatchview"))
