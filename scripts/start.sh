@@ -21,8 +21,14 @@ if [ -n "$missing" ]; then
 fi
 
 # PostgreSQL, with the role, the database, the schema and the seed made once.
-read -r pgver pgcluster < <(pg_lsclusters -h | head -n 1 | awk '{print $1, $2}')
-pg_ctlcluster "$pgver" "$pgcluster" start </dev/null >/dev/null 2>&1 || true
+# A machine restored from a snapshot may keep a stopped server's lock files, whose PIDs another
+# process now holds: PostgreSQL would take them as a live server and refuse to start.
+[ -n "$(pg_lsclusters -h)" ] || pg_createcluster "$(ls /usr/lib/postgresql | sort -n | tail -n 1)" main >/dev/null
+read -r pgver pgcluster pgport pgstatus _ pgdata _ < <(pg_lsclusters -h | head -n 1)
+if [ "${pgstatus%%,*}" != online ]; then
+    rm -f "/var/run/postgresql/.s.PGSQL.$pgport" "/var/run/postgresql/.s.PGSQL.$pgport.lock" "$pgdata/postmaster.pid"
+    pg_ctlcluster "$pgver" "$pgcluster" start </dev/null
+fi
 sql() { su postgres -c "psql -tAq -c \"$1\""; }
 [ "$(sql "SELECT 1 FROM pg_roles WHERE rolname = 'mediware'")" = 1 ] || sql "CREATE ROLE mediware LOGIN PASSWORD 'mediware'"
 if [ "$(sql "SELECT 1 FROM pg_database WHERE datname = 'mediware'")" != 1 ]; then
