@@ -39,8 +39,8 @@ fi
 dotnet build src/App.vbproj -nologo -v q
 
 # FastCGI Mono serving site/, and nginx passing every request to it.
-pkill -f "fastcgi-mono-server4 .*tcp:127.0.0.1:$FCGI_PORT" || true
-[ -f "$RUN/nginx.pid" ] && nginx -c "$RUN/nginx.conf" -s stop >/dev/null 2>&1 || true
+pkill -f "fastcgi-mono-server4.* /socket=tcp:127.0.0.1:$FCGI_PORT" || true
+pkill -f "nginx: master process nginx -c .*/\.run/nginx\.conf" || true
 sleep 1
 cat > "$RUN/nginx.conf" <<CONF
 worker_processes 1;
@@ -67,7 +67,7 @@ CONF
 nginx -c "$RUN/nginx.conf" </dev/null >/dev/null 2>&1
 URL="http://127.0.0.1:$PORT/PharmacyStore/DirectStoreIssue.aspx"
 for _ in $(seq 60); do
-    curl -s -o /dev/null "$URL" && break
+    curl -sf -o /dev/null "$URL" && break
     sleep 1
 done
 echo "Direct Store Issue: $URL"
