@@ -2,15 +2,8 @@
 ''' The checks the page makes before it adds a row, saves or deletes, each with its message.
 ''' </summary>
 Public Class IssueCheckTests
-    Private Shared Function Filled() As IssuePage
-        Dim page As New IssuePage()
-        page.ChooseOutlet("OU02")
-        page.ChooseBatch("I001", "B102", "2", "S")
-        Return page
-    End Function
-
     Private Shared Function AddRowMessages(ByVal change As Action(Of IssuePage)) As List(Of String)
-        Dim page As IssuePage = Filled()
+        Dim page As IssuePage = IssuePage.WithFooter("I001", "B102", "2", "S")
         change(page)
         page.AddRow()
         Return page.Messages()
@@ -65,16 +58,15 @@ Public Class IssueCheckTests
                                                                        p.Fields("hidtranclinic") = ""
                                                                    End Sub}}
         For Each check In cases
-            Dim page As IssuePage = Filled()
-            page.AddRow()
+            Dim page As IssuePage = IssuePage.WithRow("I001", "B102", "2", "S")
             page.Fields("txtReceivedBy") = "Nurse Mary"
             check.Value.Invoke(page)
-            page.PostBack("btSavenew", "Save[Alt + S]")
+            page.Save()
             Assert.Equal({check.Key}, page.Messages())
         Next
-        Dim empty As IssuePage = Filled()
+        Dim empty As IssuePage = IssuePage.WithFooter("I001", "B102", "2", "S")
         empty.Fields("txtReceivedBy") = "Nurse Mary"
-        empty.PostBack("btSavenew", "Save[Alt + S]")
+        empty.Save()
         Assert.Equal({"Please Add Items For Issue"}, empty.Messages())
         Assert.Equal(count, Database.Scalar("SELECT count(*) FROM store_issue"))
     End Sub
@@ -85,13 +77,7 @@ Public Class IssueCheckTests
         Dim outletStock As String = "SELECT coalesce(sum(itn_qoh), 0) FROM outlet_stock WHERE ou_code = 'OU02'"
         Dim before As Decimal = CDec(Database.Scalar(outletStock))
         Setting("UPDATE store_counter SET psc_directiss_ackmnt = @p0 WHERE psc_code = 'ST01'", "N", "Y",
-                Sub()
-                    Dim page As IssuePage = Filled()
-                    page.AddRow()
-                    page.Fields("txtReceivedBy") = "Nurse Mary"
-                    page.PostBack("btSavenew", "Save[Alt + S]")
-                    slno = page.Fields("hidSicSlno")
-                End Sub)
+                Sub() slno = IssuePage.SavedIssue().Fields("hidSicSlno"))
         Assert.Equal("Y", Database.Scalar("SELECT sic_mark FROM store_issue WHERE sic_slno = @p0", slno))
         Assert.Equal(before + 20, CDec(Database.Scalar(outletStock)))
         Dim view As New IssuePage(query:="?SlNo=" & slno)
@@ -99,11 +85,7 @@ Public Class IssueCheckTests
         view.PostBack("btndelete", " Delete [Alt+L] ", "?SlNo=" & slno)
         Assert.Equal({"Stock Already Issued Cannot Delete"}, view.Messages())
 
-        Dim issued As IssuePage = Filled()
-        issued.AddRow()
-        issued.Fields("txtReceivedBy") = "Nurse Mary"
-        issued.PostBack("btSavenew", "Save[Alt + S]")
-        slno = issued.Fields("hidSicSlno")
+        slno = IssuePage.SavedIssue().Fields("hidSicSlno")
         Dim noReason As New IssuePage(query:="?SlNo=" & slno)
         noReason.PostBack("btndelete", " Delete [Alt+L] ", "?SlNo=" & slno)
         Assert.Equal({"Please enter a valid reason..."}, noReason.Messages())

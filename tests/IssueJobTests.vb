@@ -4,34 +4,23 @@ Imports System.Text.RegularExpressions
 ''' Each job of the page, posted as the browser posts it.
 ''' </summary>
 Public Class IssueJobTests
-    Private Shared Function PageWithRow(ByVal batchNo As String, ByVal qty As String, ByVal unit As String) As IssuePage
-        Dim page As New IssuePage()
-        page.ChooseOutlet("OU02")
-        page.ChooseBatch(If(batchNo = "A201", "I002", "I001"), batchNo, qty, unit)
-        page.AddRow()
-        Return page
-    End Function
-
     ''' <summary>
     ''' A201, 1 No., then B102, 2 Packs.
     ''' </summary>
     Private Shared Function PageWithTwoRows() As IssuePage
-        Dim page As IssuePage = PageWithRow("A201", "1", "N")
+        Dim page As IssuePage = IssuePage.WithRow("I002", "A201", "1", "N")
         page.ChooseBatch("I001", "B102", "2", "S")
         page.AddRow()
         Return page
     End Function
 
-    Private Shared Function SavedIssue() As String
-        Dim page As IssuePage = PageWithRow("B102", "2", "S")
-        page.Fields("txtReceivedBy") = "Nurse Mary"
-        page.PostBack("btSavenew", "Save[Alt + S]")
-        Return page.Fields("hidSicSlno")
+    Private Shared Function B102Stock() As Decimal
+        Return CDec(Database.Scalar("SELECT itn_qty FROM store_stock WHERE psc_code = 'ST01' AND itc_batchno = 'B102'"))
     End Function
 
     <Fact>
     Public Sub AddRowShowsTheRowWithItsUnitAndTotalsOnRate()
-        Dim page As IssuePage = PageWithRow("B102", "2", "S")
+        Dim page As IssuePage = IssuePage.WithRow("I001", "B102", "2", "S")
         Assert.Empty(page.Messages())
         Assert.Equal({"B102"}, page.Rows("hiditembatchno"))
         Assert.Equal({"20.00"}, page.Rows("hdnMedUnitQty"))
@@ -46,14 +35,14 @@ Public Class IssueJobTests
     <InlineData("S", "2", "20.00")>
     <InlineData("B", "1", "100.00")>
     Public Sub QuantityInUnitsFollowsTheUnit(ByVal unit As String, ByVal qty As String, ByVal units As String)
-        Assert.Equal({units}, PageWithRow("B102", qty, unit).Rows("hdnMedUnitQty"))
+        Assert.Equal({units}, IssuePage.WithRow("I001", "B102", qty, unit).Rows("hdnMedUnitQty"))
     End Sub
 
     <Fact>
     Public Sub TotalAmountIsOnMrpWhenTheStoreSaysSo()
         Database.Table("UPDATE store_counter SET psc_siamt = 'M' WHERE psc_code = 'ST01'")
         Try
-            Assert.Equal("50.00", PageWithRow("B102", "2", "S").Text("lblamount"))
+            Assert.Equal("50.00", IssuePage.WithRow("I001", "B102", "2", "S").Text("lblamount"))
         Finally
             Database.Table("UPDATE store_counter SET psc_siamt = 'P' WHERE psc_code = 'ST01'")
         End Try
@@ -61,9 +50,7 @@ Public Class IssueJobTests
 
     <Fact>
     Public Sub RowWithoutBatchIsSplitOverBatchesInStockOldestExpiryFirst()
-        Dim page As New IssuePage()
-        page.ChooseOutlet("OU02")
-        page.ChooseBatch("I001", "B102", "60", "N")
+        Dim page As IssuePage = IssuePage.WithFooter("I001", "B102", "60", "N")
         page.Footer("hidFooterBatchCode") = ""
         page.Footer("hidFooterBatchCodeView") = ""
         page.AddRow()
@@ -77,9 +64,7 @@ Public Class IssueJobTests
 
     <Fact>
     Public Sub SplitWithoutStockSaysSo()
-        Dim page As New IssuePage()
-        page.ChooseOutlet("OU02")
-        page.ChooseBatch("I001", "B102", "5", "N")
+        Dim page As IssuePage = IssuePage.WithFooter("I001", "B102", "5", "N")
         page.Footer("hidFooterItemCode") = "I999"
         page.PostBack("btSplitByBatch")
         Assert.Equal({"Stock is not available"}, page.Messages())
@@ -120,12 +105,10 @@ Public Class IssueJobTests
 
     <Fact>
     Public Sub SaveStoresTheIssueItsLinesAndTheStockMovement()
-        Dim before As Decimal = CDec(Database.Scalar("SELECT itn_qty FROM store_stock WHERE psc_code = 'ST01' AND itc_batchno = 'B102'"))
+        Dim before As Decimal = B102Stock()
         Dim outletStock As String = "SELECT coalesce(sum(itn_qoh), 0) FROM outlet_stock WHERE ou_code = 'OU02'"
         Dim outletBefore As Object = Database.Scalar(outletStock)
-        Dim page As IssuePage = PageWithRow("B102", "2", "S")
-        page.Fields("txtReceivedBy") = "Nurse Mary"
-        page.PostBack("btSavenew", "Save[Alt + S]")
+        Dim page As IssuePage = IssuePage.SavedIssue()
         Dim slno As String = page.Fields("hidSicSlno")
         Assert.Equal({"Data Saved Successfully"}, page.Messages())
         Assert.Matches("^SI\d{8}$", slno)
@@ -134,13 +117,13 @@ Public Class IssueJobTests
         Assert.Equal({"OU02", "Nurse Mary", "36.00", "N", "N"}, issue.ItemArray.Select(Function(v) Convert.ToString(v, Globalization.CultureInfo.InvariantCulture)))
         Dim line As DataRow = Database.Row("SELECT itc_batchno, sin_qty, sic_uomtype, sin_uomqty FROM store_issue_detail WHERE sic_slno = @p0", slno)
         Assert.Equal({"B102", "20.00", "S", "2.00"}, line.ItemArray.Select(Function(v) Convert.ToString(v, Globalization.CultureInfo.InvariantCulture)))
-        Assert.Equal(before - 20, CDec(Database.Scalar("SELECT itn_qty FROM store_stock WHERE psc_code = 'ST01' AND itc_batchno = 'B102'")))
+        Assert.Equal(before - 20, B102Stock())
         Assert.Equal(outletBefore, Database.Scalar(outletStock))
     End Sub
 
     <Fact>
     Public Sub SavedIssueIsShownWithItsLinesAndCancelledWithStatusY()
-        Dim slno As String = SavedIssue()
+        Dim slno As String = IssuePage.SavedIssue().Fields("hidSicSlno")
         Dim page As New IssuePage(query:="?SlNo=" & slno)
         Assert.Contains(slno, page.Text("divIssueNo"))
         Assert.Equal("Anita Rao", page.Fields("txtIssuedBy"))
@@ -157,14 +140,14 @@ Public Class IssueJobTests
 
     <Fact>
     Public Sub DeletingASavedIssueCancelsItAndReturnsTheStock()
-        Dim slno As String = SavedIssue()
-        Dim before As Decimal = CDec(Database.Scalar("SELECT itn_qty FROM store_stock WHERE psc_code = 'ST01' AND itc_batchno = 'B102'"))
+        Dim slno As String = IssuePage.SavedIssue().Fields("hidSicSlno")
+        Dim before As Decimal = B102Stock()
         Dim page As New IssuePage(query:="?SlNo=" & slno)
         page.Fields("hdnremark") = "wrong outlet"
         page.PostBack("btndelete", " Delete [Alt+L] ", "?SlNo=" & slno)
         Assert.Equal({"Data Deleted Successfully"}, page.Messages())
         Assert.Contains("<b>Cancelled</b>", page.Html)
         Assert.Equal({"Y", "wrong outlet"}, Database.Row("SELECT sic_cancel, sic_cancelreason FROM store_issue WHERE sic_slno = @p0", slno).ItemArray)
-        Assert.Equal(before + 20, CDec(Database.Scalar("SELECT itn_qty FROM store_stock WHERE psc_code = 'ST01' AND itc_batchno = 'B102'")))
+        Assert.Equal(before + 20, B102Stock())
     End Sub
 End Class

@@ -128,4 +128,34 @@ Public Class IssuePage
     Public Sub AddRow()
         PostBack(FooterPrefix & "imgAdd", Nothing)
     End Sub
+
+    Public Sub Save()
+        PostBack("btSavenew", "Save[Alt + S]")
+    End Sub
+
+    ''' <summary>
+    ''' A new page for outlet OU02 with the batch chosen in the footer.
+    ''' </summary>
+    Public Shared Function WithFooter(ByVal itCode As String, ByVal batchNo As String, ByVal qty As String, ByVal unit As String) As IssuePage
+        Dim page As New IssuePage()
+        page.ChooseOutlet("OU02")
+        page.ChooseBatch(itCode, batchNo, qty, unit)
+        Return page
+    End Function
+
+    Public Shared Function WithRow(ByVal itCode As String, ByVal batchNo As String, ByVal qty As String, ByVal unit As String) As IssuePage
+        Dim page As IssuePage = WithFooter(itCode, batchNo, qty, unit)
+        page.AddRow()
+        Return page
+    End Function
+
+    ''' <summary>
+    ''' The page after saving 2 Packs of B102 to OU02, received by Nurse Mary.
+    ''' </summary>
+    Public Shared Function SavedIssue() As IssuePage
+        Dim page As IssuePage = WithRow("I001", "B102", "2", "S")
+        page.Fields("txtReceivedBy") = "Nurse Mary"
+        page.Save()
+        Return page
+    End Function
 End Class
