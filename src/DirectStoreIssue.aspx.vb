@@ -351,6 +351,12 @@ Partial Public Class PharmacyStore_DirectStoreIssue
                             CType(item.FindControl("txtFooterQty"), HtmlInputText).Focus()
                             Exit Sub
                         End If
+                        If Val(CType(item.FindControl("hdnUnitQty"), HtmlInputHidden).Value) > bqty Then
+                            _genFun.RunScript(Me, "ShowError('Warning','Insufficient Quantity on Batch');", False)
+                            _genFun.RunScript(Me, "pageHeight();", True)
+                            CType(item.FindControl("txtFooterQty"), HtmlInputText).Focus()
+                            Exit Sub
+                        End If
 
                     End If
                     item = Nothing

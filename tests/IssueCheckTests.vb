@@ -29,6 +29,7 @@ Public Class IssueCheckTests
         Assert.Equal({"Quantity cannot be Zero"}, AddRowMessages(Sub(p) p.Footer("txtFooterQty") = "0"))
         Assert.Equal({"Quantity cannot be Zero", "Quantity cannot be Empty"}, AddRowMessages(Sub(p) p.Footer("txtFooterQty") = ""))
         Assert.Equal({"Insufficient Quantity on Batch"}, AddRowMessages(Sub(p) p.Footer("txtFooterQty") = "100000"))
+        Assert.Equal({"Insufficient Quantity on Batch"}, AddRowMessages(Sub(p) p.ChooseBatch("I001", "B101", "1", "B")))
         Assert.Equal({"Item Already Expired"}, AddRowMessages(Sub(p) p.ChooseBatch("I001", "B100", "1", "N")))
         Assert.Equal({"Enter Qty"}, AddRowMessages(Sub(p) p.Footer("hdnUnit") = ""))
         Assert.Equal({"Batch Already added"}, AddRowMessages(Sub(p)
