@@ -1290,7 +1290,7 @@ Partial Public Class PharmacyStore_DirectStoreIssue
         Dim strBatchItemCode As String
         Dim rowsCount As Integer
         Dim prevQty As Integer = 0
-        Dim batqty As Integer = 0
+        Dim batqty As Decimal = 0
         Dim ExpiryDate As Date
         Dim totalqty As Decimal
         Dim boxqty As Integer
@@ -1372,7 +1372,7 @@ Partial Public Class PharmacyStore_DirectStoreIssue
 
                                             dtBatchList.Rows.RemoveAt(Counter)
                                             dtBatchList.AcceptChanges()
-                                            If dtBatchList.Rows.Count > 0 Then
+                                            If dtBatchList.Rows.Count > Counter Then
                                                 strBatchNO = dtBatchList.Rows(Counter)("ITC_BATCHNO").ToString.Trim
                                                 strBatchItemCode = dtBatchList.Rows(Counter)("IT_CODE").ToString.Trim
                                                 strDocNo = dtBatchList.Rows(Counter)("ITC_DOCNO").ToString.Trim
@@ -1386,7 +1386,7 @@ Partial Public Class PharmacyStore_DirectStoreIssue
                                 Next
                             End If
 
-                            If dtBatchList.Rows.Count > 0 Then
+                            If dtBatchList.Rows.Count > Counter Then
                                 stran_qty = If(IsDBNull(dtBatchList.Rows(Counter)("Itn_Qty")), 0, dtBatchList.Rows(Counter)("Itn_Qty"))
 
                                 strExpDate = _genFun.GetDateString(dtBatchList.Rows(Counter)("Itd_Expdate"), "dd/MM/yyyy")
@@ -1460,10 +1460,11 @@ Partial Public Class PharmacyStore_DirectStoreIssue
 
                                 If totalqty > 0 Then
                                     Dim last_batchno As String = dtBatchList.Rows(Counter)("itc_batchno").ToString.Trim
-                                    Dim tbat_qty As Integer = dtBatchList.Rows(Counter)("Itn_Qty").ToString
+                                    ' The batch's stock counted in the unit that the quantity is asked in.
+                                    Dim tbat_qty As Decimal = Val(dtBatchList.Rows(Counter)("Itn_Qty")) / If(Unit = "S", Val(MedStripsqty), If(Unit = "B", boxqty, 1))
                                     If tbat_qty > 0 And totalqty > 0 Then
                                         lpartAdded = True
-                                        Dim bal_qty As Integer = (totalqty - batqty)
+                                        Dim bal_qty As Decimal = (totalqty - batqty)
                                         If bal_qty > tbat_qty Then
                                             dtNewRow("itn_qty") = tbat_qty
                                         Else
@@ -1481,7 +1482,7 @@ Partial Public Class PharmacyStore_DirectStoreIssue
                                         If Unit = "N" Then
                                             dtNewRow("UnitQty") = dtNewRow("itn_qty")
                                         ElseIf Unit = "S" Then
-                                            dtNewRow("UnitQty") = dtNewRow("itn_qty") * dtNewRow("ITN_PACK")
+                                            dtNewRow("UnitQty") = dtNewRow("itn_qty") * MedStripsqty
                                         ElseIf Unit = "B" Then
                                             dtNewRow("UnitQty") = dtNewRow("itn_qty") * boxqty
                                         End If

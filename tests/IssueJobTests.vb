@@ -62,6 +62,35 @@ Public Class IssueJobTests
         Assert.Equal("60", page.Text("lbltotissue"))
     End Sub
 
+    ''' <summary>
+    ''' Leaves the footer without a batch and splits its quantity over the batches in stock.
+    ''' </summary>
+    Private Shared Sub SplitByBatch(ByVal page As IssuePage)
+        page.Footer("hidFooterBatchCode") = ""
+        page.Footer("hidFooterBatchCodeView") = ""
+        page.PostBack("btSplitByBatch")
+    End Sub
+
+    <Theory>
+    <InlineData("I002", "A201", "2", "S", "20.00")>
+    <InlineData("I001", "B101", "2.5", "N", "2.50")>
+    <InlineData("I001", "B101", "5", "S", "40.00,10.00")>
+    Public Sub SplitRowsInUnitsFollowTheUnitAndTheBatchStock(ByVal itCode As String, ByVal batchNo As String, ByVal qty As String, ByVal unit As String, ByVal units As String)
+        Dim page As IssuePage = IssuePage.WithFooter(itCode, batchNo, qty, unit)
+        SplitByBatch(page)
+        Assert.Equal(units.Split(","c), page.Rows("hdnMedUnitQty"))
+    End Sub
+
+    <Fact>
+    Public Sub SplitPassesOverTheLastBatchWhenTheGridHoldsIt()
+        Dim page As IssuePage = IssuePage.WithRow("I001", "B102", "2", "N")
+        page.ChooseBatch("I001", "B102", "60", "N")
+        SplitByBatch(page)
+        Assert.Equal({"Item already added"}, page.Messages())
+        Assert.Equal({"B102", "B101"}, page.Rows("hiditembatchno"))
+        Assert.Equal({"2", "40"}, page.Rows("hiditemqty"))
+    End Sub
+
     <Fact>
     Public Sub SplitWithoutStockSaysSo()
         Dim page As IssuePage = IssuePage.WithFooter("I001", "B102", "5", "N")
