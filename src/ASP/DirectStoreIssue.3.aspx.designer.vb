@@ -34,7 +34,7 @@ Partial Public Class pharmacystore_directstoreissue_aspx
         Dim literal As System.Web.UI.DataBoundLiteralControl = CType(sender, System.Web.UI.DataBoundLiteralControl)
         Dim Container As System.Web.UI.WebControls.RepeaterItem = CType(literal.BindingContainer, System.Web.UI.WebControls.RepeaterItem)
         literal.SetDataBoundString(0, System.Convert.ToString(Container.DataItem("ITC_DESC"), System.Globalization.CultureInfo.CurrentCulture))
-        literal.SetDataBoundString(1, System.Convert.ToString(IIf(Not IsDBNull(Container.DataItem("MCC_BATCHRQD")), IIf(Container.DataItem("MCC_BATCHRQD") = "N", "", Container.DataItem("ITC_BATCHNO")), ""), System.Globalization.CultureInfo.CurrentCulture))
+        literal.SetDataBoundString(1, System.Convert.ToString(If(Not IsDBNull(Container.DataItem("MCC_BATCHRQD")), IIf(Container.DataItem("MCC_BATCHRQD") = "N", "", Container.DataItem("ITC_BATCHNO")), ""), System.Globalization.CultureInfo.CurrentCulture))
     End Sub
 
     <System.Diagnostics.DebuggerNonUserCode()> _
@@ -66,7 +66,7 @@ Partial Public Class pharmacystore_directstoreissue_aspx
     Public Sub __DataBind__control106(ByVal sender As Object, ByVal e As System.EventArgs)
         Dim literal As System.Web.UI.DataBoundLiteralControl = CType(sender, System.Web.UI.DataBoundLiteralControl)
         Dim Container As System.Web.UI.WebControls.RepeaterItem = CType(literal.BindingContainer, System.Web.UI.WebControls.RepeaterItem)
-        literal.SetDataBoundString(0, System.Convert.ToString(If(Not IsDBNull(Container.DataItem("ITD_EXPDATE")), IIf(Container.DataItem("MCC_BATCHRQD") = "N", "", New GenFunction().GetDateString(CDate(Container.DataItem("ITD_EXPDATE")), "dd/MM/yyyy")), ""), System.Globalization.CultureInfo.CurrentCulture))
+        literal.SetDataBoundString(0, System.Convert.ToString(If(Not IsDBNull(Container.DataItem("ITD_EXPDATE")), IIf(IsDBNull(Container.DataItem("MCC_BATCHRQD")) OrElse Container.DataItem("MCC_BATCHRQD") = "N", "", New GenFunction().GetDateString(CDate(Container.DataItem("ITD_EXPDATE")), "dd/MM/yyyy")), ""), System.Globalization.CultureInfo.CurrentCulture))
     End Sub
 
     <System.Diagnostics.DebuggerNonUserCode()> _
@@ -102,7 +102,7 @@ Partial Public Class pharmacystore_directstoreissue_aspx
     Public Sub __DataBind__control108(ByVal sender As Object, ByVal e As System.EventArgs)
         Dim literal As System.Web.UI.DataBoundLiteralControl = CType(sender, System.Web.UI.DataBoundLiteralControl)
         Dim Container As System.Web.UI.WebControls.RepeaterItem = CType(literal.BindingContainer, System.Web.UI.WebControls.RepeaterItem)
-        literal.SetDataBoundString(0, System.Convert.ToString(IIf(IsDBNull(Container.DataItem("SIC_UOMTYPE")), "", IIf(Container.DataItem("SIC_UOMTYPE") = "B", "Box", IIf(Container.DataItem("SIC_UOMTYPE") = "S", "Pack", IIf(Container.DataItem("SIC_UOMTYPE") = "N", "No.", "")))), System.Globalization.CultureInfo.CurrentCulture))
+        literal.SetDataBoundString(0, System.Convert.ToString(If(IsDBNull(Container.DataItem("SIC_UOMTYPE")), "", IIf(Container.DataItem("SIC_UOMTYPE") = "B", "Box", IIf(Container.DataItem("SIC_UOMTYPE") = "S", "Pack", IIf(Container.DataItem("SIC_UOMTYPE") = "N", "No.", "")))), System.Globalization.CultureInfo.CurrentCulture))
         literal.SetDataBoundString(1, System.Convert.ToString(FormatNumber(CDbl(Container.DataItem("SIN_UOMQTY")), CInt(hdnQtyDecimal.Value), TriState.UseDefault, TriState.UseDefault, TriState.False), System.Globalization.CultureInfo.CurrentCulture))
         literal.SetDataBoundString(2, System.Convert.ToString(FormatNumber(CDbl(Container.DataItem("SIN_QTY")), CInt(hdnQtyDecimal.Value), TriState.UseDefault, TriState.UseDefault, TriState.False), System.Globalization.CultureInfo.CurrentCulture))
         literal.SetDataBoundString(3, System.Convert.ToString(FormatNumber(CDbl(If(IsDBNull(Container.DataItem("SIN_STQOH")), 0, Container.DataItem("SIN_STQOH"))), 0, TriState.UseDefault, TriState.UseDefault, TriState.False), System.Globalization.CultureInfo.CurrentCulture))

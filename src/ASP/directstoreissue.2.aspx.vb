@@ -620,7 +620,7 @@ Namespace ASP
             ' hdnQtyDecimal "3", 1250.5 shows as 1250.500, never 1,250.500. CInt throws if
             ' hdnQtyDecimal does not hold a whole number, so that field must be filled before this
             ' repeater is bound.
-            __ctrl.SetDataBoundString(0, System.Convert.ToString(FormatNumber(CDec(If(IsDBNull(Container.DataItem("UnitQty")), hdnQtyDecimal.Value, Container.DataItem("UnitQty"))), CInt(hdnQtyDecimal.Value), TriState.UseDefault, TriState.UseDefault, TriState.False), System.Globalization.CultureInfo.CurrentCulture))
+            __ctrl.SetDataBoundString(0, System.Convert.ToString(FormatNumber(CDec(If(IsDBNull(Container.DataItem("UnitQty")), 0, Container.DataItem("UnitQty"))), CInt(hdnQtyDecimal.Value), TriState.UseDefault, TriState.UseDefault, TriState.False), System.Globalization.CultureInfo.CurrentCulture))
         End Sub
 
         '''<summary>
