@@ -800,6 +800,7 @@ Partial Public Class PharmacyStore_DirectStoreIssue
 
         Catch ex As Exception
             _genFun.AddToLogFile("Method : " & System.Reflection.MethodBase.GetCurrentMethod().Name & " , Exception: " & ex.Message & " Exception Path : " & Web.HttpContext.Current.Request.RawUrl, ex, "", "")
+            _genFun.RunScript(Me, "ShowError('Warning','Error on Save');", False)
             _genFun.RunScript(Me, "pageHeight();", True)
         End Try
     End Sub
@@ -1064,7 +1065,7 @@ Partial Public Class PharmacyStore_DirectStoreIssue
             End If
         Catch ex As Exception
             _genFun.AddToLogFile("Method : " & System.Reflection.MethodBase.GetCurrentMethod().Name & " , Exception: " & ex.Message & " Exception Path : " & Web.HttpContext.Current.Request.RawUrl, ex, "", "")
-
+            _genFun.RunScript(Me, "ShowError('Warning','Error on Deletion');", False)
         End Try
     End Sub
 #End Region
@@ -1106,7 +1107,7 @@ Partial Public Class PharmacyStore_DirectStoreIssue
                     txtReceivedBy.Attributes.Remove("Mandatory")
                 End If
             Else
-                ViewState("Madatory") = Nothing
+                ViewState("Mandatory") = Nothing
                 g.RunScript(Me, "$('#txtReceivedBy').removeClass('Mandatory');", True)
                 g.RunScript(Me, "pageHeight();", True)
             End If
