@@ -321,7 +321,8 @@ Partial Public Class PharmacyStore_DirectStoreIssue
                         Exit Sub
                     End If
                     Dim bqty As Double = Val(CType(item.FindControl("txtFooterBatchQty"), HtmlInputText).Value)
-                    If Val(CType(item.FindControl("txtFooterQty"), HtmlInputText).Value) > Val(CType(item.FindControl("txtFooterBatchQty"), HtmlInputText).Value) Then
+                    ' The quantity counted in units, as below, against the batch's stock.
+                    If Val(CType(item.FindControl("txtFooterQty"), HtmlInputText).Value) * If(CType(item.FindControl("hdnUnit"), HtmlInputHidden).Value = "S", Val(CType(item.FindControl("hdnMedStrips"), HtmlInputHidden).Value), If(CType(item.FindControl("hdnUnit"), HtmlInputHidden).Value = "B", Val(CType(item.FindControl("hdnBox"), HtmlInputHidden).Value), 1)) > bqty Then
                         _genFun.RunScript(Me, "ShowError('Warning','Insufficient Quantity on Batch');", False)
                         _genFun.RunScript(Me, "pageHeight();", True)
                         CType(item.FindControl("txtFooterQty"), HtmlInputText).Focus()
@@ -348,12 +349,6 @@ Partial Public Class PharmacyStore_DirectStoreIssue
                             CType(item.FindControl("hdnUnitQty"), HtmlInputHidden).Value = (Unit * Box)
                         Else
                             _genFun.RunScript(Me, "ShowError('Warning','Enter Qty');", False)
-                            CType(item.FindControl("txtFooterQty"), HtmlInputText).Focus()
-                            Exit Sub
-                        End If
-                        If Val(CType(item.FindControl("hdnUnitQty"), HtmlInputHidden).Value) > bqty Then
-                            _genFun.RunScript(Me, "ShowError('Warning','Insufficient Quantity on Batch');", False)
-                            _genFun.RunScript(Me, "pageHeight();", True)
                             CType(item.FindControl("txtFooterQty"), HtmlInputText).Focus()
                             Exit Sub
                         End If
