@@ -5,13 +5,11 @@ Partial Public Class pharmacystore_directstoreissue_aspx
     <Global.System.Diagnostics.DebuggerNonUserCodeAttribute()> _
     Private Function __BuildControl__control46() As System.Web.UI.HtmlControls.HtmlInputHidden
         Dim ctrl As System.Web.UI.HtmlControls.HtmlInputHidden
-        Dim ctrl1 As System.Web.UI.HtmlControls.HtmlInputHidden
-        ctrl1 = New System.Web.UI.HtmlControls.HtmlInputHidden
-        ctrl1.TemplateControl = Me
-        ctrl1.Attributes("type") = "hidden"
-        ctrl1.ID = "hiditemtxcode"
-        AddHandler ctrl1.DataBinding, AddressOf Me.__DataBinding__control46
-        ctrl = ctrl1
+        ctrl = New System.Web.UI.HtmlControls.HtmlInputHidden
+        ctrl.TemplateControl = Me
+        ctrl.Attributes("type") = "hidden"
+        ctrl.ID = "hiditemtxcode"
+        AddHandler ctrl.DataBinding, AddressOf Me.__DataBinding__control46
         Return ctrl
     End Function
 
@@ -26,13 +24,11 @@ Partial Public Class pharmacystore_directstoreissue_aspx
     <Global.System.Diagnostics.DebuggerNonUserCodeAttribute()> _
     Private Function __BuildControl__control47() As System.Web.UI.HtmlControls.HtmlInputHidden
         Dim ctrl As System.Web.UI.HtmlControls.HtmlInputHidden
-        Dim ctrl1 As System.Web.UI.HtmlControls.HtmlInputHidden
-        ctrl1 = New System.Web.UI.HtmlControls.HtmlInputHidden
-        ctrl1.TemplateControl = Me
-        ctrl1.Attributes("type") = "hidden"
-        ctrl1.ID = "hiditemorigmrp"
-        AddHandler ctrl1.DataBinding, AddressOf Me.__DataBinding__control47
-        ctrl = ctrl1
+        ctrl = New System.Web.UI.HtmlControls.HtmlInputHidden
+        ctrl.TemplateControl = Me
+        ctrl.Attributes("type") = "hidden"
+        ctrl.ID = "hiditemorigmrp"
+        AddHandler ctrl.DataBinding, AddressOf Me.__DataBinding__control47
         Return ctrl
     End Function
 
@@ -47,13 +43,11 @@ Partial Public Class pharmacystore_directstoreissue_aspx
     <Global.System.Diagnostics.DebuggerNonUserCodeAttribute()> _
     Private Function __BuildControl__control48() As System.Web.UI.HtmlControls.HtmlInputHidden
         Dim ctrl As System.Web.UI.HtmlControls.HtmlInputHidden
-        Dim ctrl1 As System.Web.UI.HtmlControls.HtmlInputHidden
-        ctrl1 = New System.Web.UI.HtmlControls.HtmlInputHidden
-        ctrl1.TemplateControl = Me
-        ctrl1.Attributes("type") = "hidden"
-        ctrl1.ID = "hiditembarcode"
-        AddHandler ctrl1.DataBinding, AddressOf Me.__DataBinding__control48
-        ctrl = ctrl1
+        ctrl = New System.Web.UI.HtmlControls.HtmlInputHidden
+        ctrl.TemplateControl = Me
+        ctrl.Attributes("type") = "hidden"
+        ctrl.ID = "hiditembarcode"
+        AddHandler ctrl.DataBinding, AddressOf Me.__DataBinding__control48
         Return ctrl
     End Function
 
@@ -68,13 +62,11 @@ Partial Public Class pharmacystore_directstoreissue_aspx
     <Global.System.Diagnostics.DebuggerNonUserCodeAttribute()> _
     Private Function __BuildControl__control49() As System.Web.UI.HtmlControls.HtmlInputHidden
         Dim ctrl As System.Web.UI.HtmlControls.HtmlInputHidden
-        Dim ctrl1 As System.Web.UI.HtmlControls.HtmlInputHidden
-        ctrl1 = New System.Web.UI.HtmlControls.HtmlInputHidden
-        ctrl1.TemplateControl = Me
-        ctrl1.Attributes("type") = "hidden"
-        ctrl1.ID = "hiditemPQoh"
-        AddHandler ctrl1.DataBinding, AddressOf Me.__DataBinding__control49
-        ctrl = ctrl1
+        ctrl = New System.Web.UI.HtmlControls.HtmlInputHidden
+        ctrl.TemplateControl = Me
+        ctrl.Attributes("type") = "hidden"
+        ctrl.ID = "hiditemPQoh"
+        AddHandler ctrl.DataBinding, AddressOf Me.__DataBinding__control49
         Return ctrl
     End Function
 
@@ -89,13 +81,11 @@ Partial Public Class pharmacystore_directstoreissue_aspx
     <Global.System.Diagnostics.DebuggerNonUserCodeAttribute()> _
     Private Function __BuildControl__control50() As System.Web.UI.HtmlControls.HtmlInputHidden
         Dim ctrl As System.Web.UI.HtmlControls.HtmlInputHidden
-        Dim ctrl1 As System.Web.UI.HtmlControls.HtmlInputHidden
-        ctrl1 = New System.Web.UI.HtmlControls.HtmlInputHidden
-        ctrl1.TemplateControl = Me
-        ctrl1.Attributes("type") = "hidden"
-        ctrl1.ID = "hiditemstockable"
-        AddHandler ctrl1.DataBinding, AddressOf Me.__DataBinding__control50
-        ctrl = ctrl1
+        ctrl = New System.Web.UI.HtmlControls.HtmlInputHidden
+        ctrl.TemplateControl = Me
+        ctrl.Attributes("type") = "hidden"
+        ctrl.ID = "hiditemstockable"
+        AddHandler ctrl.DataBinding, AddressOf Me.__DataBinding__control50
         Return ctrl
     End Function
 
@@ -110,13 +100,11 @@ Partial Public Class pharmacystore_directstoreissue_aspx
     <Global.System.Diagnostics.DebuggerNonUserCodeAttribute()> _
     Private Function __BuildControl__control51() As System.Web.UI.HtmlControls.HtmlInputHidden
         Dim ctrl As System.Web.UI.HtmlControls.HtmlInputHidden
-        Dim ctrl1 As System.Web.UI.HtmlControls.HtmlInputHidden
-        ctrl1 = New System.Web.UI.HtmlControls.HtmlInputHidden
-        ctrl1.TemplateControl = Me
-        ctrl1.Attributes("type") = "hidden"
-        ctrl1.ID = "hiditembatchrqd"
-        AddHandler ctrl1.DataBinding, AddressOf Me.__DataBinding__control51
-        ctrl = ctrl1
+        ctrl = New System.Web.UI.HtmlControls.HtmlInputHidden
+        ctrl.TemplateControl = Me
+        ctrl.Attributes("type") = "hidden"
+        ctrl.ID = "hiditembatchrqd"
+        AddHandler ctrl.DataBinding, AddressOf Me.__DataBinding__control51
         Return ctrl
     End Function
 
@@ -131,13 +119,11 @@ Partial Public Class pharmacystore_directstoreissue_aspx
     <Global.System.Diagnostics.DebuggerNonUserCodeAttribute()> _
     Private Function __BuildControl__control52() As System.Web.UI.HtmlControls.HtmlInputHidden
         Dim ctrl As System.Web.UI.HtmlControls.HtmlInputHidden
-        Dim ctrl1 As System.Web.UI.HtmlControls.HtmlInputHidden
-        ctrl1 = New System.Web.UI.HtmlControls.HtmlInputHidden
-        ctrl1.TemplateControl = Me
-        ctrl1.Attributes("type") = "hidden"
-        ctrl1.ID = "hidSaved"
-        AddHandler ctrl1.DataBinding, AddressOf Me.__DataBinding__control52
-        ctrl = ctrl1
+        ctrl = New System.Web.UI.HtmlControls.HtmlInputHidden
+        ctrl.TemplateControl = Me
+        ctrl.Attributes("type") = "hidden"
+        ctrl.ID = "hidSaved"
+        AddHandler ctrl.DataBinding, AddressOf Me.__DataBinding__control52
         Return ctrl
     End Function
 
@@ -152,13 +138,11 @@ Partial Public Class pharmacystore_directstoreissue_aspx
     <Global.System.Diagnostics.DebuggerNonUserCodeAttribute()> _
     Private Function __BuildControl__control53() As System.Web.UI.HtmlControls.HtmlInputHidden
         Dim ctrl As System.Web.UI.HtmlControls.HtmlInputHidden
-        Dim ctrl1 As System.Web.UI.HtmlControls.HtmlInputHidden
-        ctrl1 = New System.Web.UI.HtmlControls.HtmlInputHidden
-        ctrl1.TemplateControl = Me
-        ctrl1.Attributes("type") = "hidden"
-        ctrl1.ID = "hidRemoved"
-        AddHandler ctrl1.DataBinding, AddressOf Me.__DataBinding__control53
-        ctrl = ctrl1
+        ctrl = New System.Web.UI.HtmlControls.HtmlInputHidden
+        ctrl.TemplateControl = Me
+        ctrl.Attributes("type") = "hidden"
+        ctrl.ID = "hidRemoved"
+        AddHandler ctrl.DataBinding, AddressOf Me.__DataBinding__control53
         Return ctrl
     End Function
 
@@ -173,13 +157,11 @@ Partial Public Class pharmacystore_directstoreissue_aspx
     <Global.System.Diagnostics.DebuggerNonUserCodeAttribute()> _
     Private Function __BuildControl__control54() As System.Web.UI.HtmlControls.HtmlInputHidden
         Dim ctrl As System.Web.UI.HtmlControls.HtmlInputHidden
-        Dim ctrl1 As System.Web.UI.HtmlControls.HtmlInputHidden
-        ctrl1 = New System.Web.UI.HtmlControls.HtmlInputHidden
-        ctrl1.TemplateControl = Me
-        ctrl1.Attributes("type") = "hidden"
-        ctrl1.ID = "hidTxnsalper"
-        AddHandler ctrl1.DataBinding, AddressOf Me.__DataBinding__control54
-        ctrl = ctrl1
+        ctrl = New System.Web.UI.HtmlControls.HtmlInputHidden
+        ctrl.TemplateControl = Me
+        ctrl.Attributes("type") = "hidden"
+        ctrl.ID = "hidTxnsalper"
+        AddHandler ctrl.DataBinding, AddressOf Me.__DataBinding__control54
         Return ctrl
     End Function
 
@@ -194,13 +176,11 @@ Partial Public Class pharmacystore_directstoreissue_aspx
     <Global.System.Diagnostics.DebuggerNonUserCodeAttribute()> _
     Private Function __BuildControl__control55() As System.Web.UI.HtmlControls.HtmlInputHidden
         Dim ctrl As System.Web.UI.HtmlControls.HtmlInputHidden
-        Dim ctrl1 As System.Web.UI.HtmlControls.HtmlInputHidden
-        ctrl1 = New System.Web.UI.HtmlControls.HtmlInputHidden
-        ctrl1.TemplateControl = Me
-        ctrl1.Attributes("type") = "hidden"
-        ctrl1.ID = "hidItemSlno"
-        AddHandler ctrl1.DataBinding, AddressOf Me.__DataBinding__control55
-        ctrl = ctrl1
+        ctrl = New System.Web.UI.HtmlControls.HtmlInputHidden
+        ctrl.TemplateControl = Me
+        ctrl.Attributes("type") = "hidden"
+        ctrl.ID = "hidItemSlno"
+        AddHandler ctrl.DataBinding, AddressOf Me.__DataBinding__control55
         Return ctrl
     End Function
 
@@ -215,14 +195,12 @@ Partial Public Class pharmacystore_directstoreissue_aspx
     <Global.System.Diagnostics.DebuggerNonUserCodeAttribute()> _
     Private Function __BuildControl__control56() As System.Web.UI.HtmlControls.HtmlInputHidden
         Dim ctrl As System.Web.UI.HtmlControls.HtmlInputHidden
-        Dim ctrl1 As System.Web.UI.HtmlControls.HtmlInputHidden
-        ctrl1 = New System.Web.UI.HtmlControls.HtmlInputHidden
-        ctrl1.TemplateControl = Me
-        ctrl1.Attributes("type") = "hidden"
-        ctrl1.Attributes("class") = "MedBoxQty"
-        ctrl1.ID = "hdnMedBoxQty"
-        AddHandler ctrl1.DataBinding, AddressOf Me.__DataBinding__control56
-        ctrl = ctrl1
+        ctrl = New System.Web.UI.HtmlControls.HtmlInputHidden
+        ctrl.TemplateControl = Me
+        ctrl.Attributes("type") = "hidden"
+        ctrl.Attributes("class") = "MedBoxQty"
+        ctrl.ID = "hdnMedBoxQty"
+        AddHandler ctrl.DataBinding, AddressOf Me.__DataBinding__control56
         Return ctrl
     End Function
 
@@ -237,14 +215,12 @@ Partial Public Class pharmacystore_directstoreissue_aspx
     <Global.System.Diagnostics.DebuggerNonUserCodeAttribute()> _
     Private Function __BuildControl__control57() As System.Web.UI.HtmlControls.HtmlInputHidden
         Dim ctrl As System.Web.UI.HtmlControls.HtmlInputHidden
-        Dim ctrl1 As System.Web.UI.HtmlControls.HtmlInputHidden
-        ctrl1 = New System.Web.UI.HtmlControls.HtmlInputHidden
-        ctrl1.TemplateControl = Me
-        ctrl1.Attributes("type") = "hidden"
-        ctrl1.Attributes("class") = "MedStripQty"
-        ctrl1.ID = "hdnMedStripQty"
-        AddHandler ctrl1.DataBinding, AddressOf Me.__DataBinding__control57
-        ctrl = ctrl1
+        ctrl = New System.Web.UI.HtmlControls.HtmlInputHidden
+        ctrl.TemplateControl = Me
+        ctrl.Attributes("type") = "hidden"
+        ctrl.Attributes("class") = "MedStripQty"
+        ctrl.ID = "hdnMedStripQty"
+        AddHandler ctrl.DataBinding, AddressOf Me.__DataBinding__control57
         Return ctrl
     End Function
 
@@ -419,118 +395,101 @@ Partial Public Class pharmacystore_directstoreissue_aspx
     <Global.System.Diagnostics.DebuggerNonUserCodeAttribute()> _
     Private Function __BuildControl__control59() As System.Web.UI.HtmlControls.HtmlInputText
         Dim ctrl As System.Web.UI.HtmlControls.HtmlInputText
-        Dim ctrl10 As System.Web.UI.HtmlControls.HtmlInputText
-        ctrl10 = New System.Web.UI.HtmlControls.HtmlInputText
-        ctrl10.TemplateControl = Me
-        ctrl10.Attributes("type") = "text"
-        ctrl10.ID = "txtFooterItemDesc"
-        ctrl10.Attributes("style") = "width: 95%;"
-        ctrl10.Attributes("class") = "Mandatory"
-        ctrl10.Attributes("autocomplete") = "off"
-        ctrl10.Attributes("onfocus") = "this.select();"
-        ctrl = ctrl10
+        ctrl = New System.Web.UI.HtmlControls.HtmlInputText
+        ctrl.TemplateControl = Me
+        ctrl.Attributes("type") = "text"
+        ctrl.ID = "txtFooterItemDesc"
+        ctrl.Attributes("style") = "width: 95%;"
+        ctrl.Attributes("class") = "Mandatory"
+        ctrl.Attributes("autocomplete") = "off"
+        ctrl.Attributes("onfocus") = "this.select();"
         Return ctrl
     End Function
 
     <Global.System.Diagnostics.DebuggerNonUserCodeAttribute()> _
     Private Function __BuildControl__control60() As System.Web.UI.HtmlControls.HtmlInputHidden
         Dim ctrl As System.Web.UI.HtmlControls.HtmlInputHidden
-        Dim ctrl1 As System.Web.UI.HtmlControls.HtmlInputHidden
-        ctrl1 = New System.Web.UI.HtmlControls.HtmlInputHidden
-        ctrl1.TemplateControl = Me
-        ctrl1.Attributes("type") = "hidden"
-        ctrl1.Attributes("class") = "HiddenFooterItemCode"
-        ctrl1.ID = "hidFooterItemCode"
-        ctrl = ctrl1
+        ctrl = New System.Web.UI.HtmlControls.HtmlInputHidden
+        ctrl.TemplateControl = Me
+        ctrl.Attributes("type") = "hidden"
+        ctrl.Attributes("class") = "HiddenFooterItemCode"
+        ctrl.ID = "hidFooterItemCode"
         Return ctrl
     End Function
 
     <Global.System.Diagnostics.DebuggerNonUserCodeAttribute()> _
     Private Function __BuildControl__control61() As System.Web.UI.HtmlControls.HtmlInputText
         Dim ctrl As System.Web.UI.HtmlControls.HtmlInputText
-        Dim ctrl11 As System.Web.UI.HtmlControls.HtmlInputText
-        ctrl11 = New System.Web.UI.HtmlControls.HtmlInputText
-        ctrl11.TemplateControl = Me
-        ctrl11.Attributes("type") = "text"
-        ctrl11.ID = "txtFooterBatchName"
-        ctrl11.Attributes("style") = "width: 86%;"
-        ctrl11.Attributes("class") = "Mandatory"
-        ctrl11.Attributes("autocomplete") = "off"
-        ctrl11.Attributes("tabindex") = "0"
-        ctrl11.Attributes("onfocus") = "this.select();"
-        ctrl = ctrl11
+        ctrl = New System.Web.UI.HtmlControls.HtmlInputText
+        ctrl.TemplateControl = Me
+        ctrl.Attributes("type") = "text"
+        ctrl.ID = "txtFooterBatchName"
+        ctrl.Attributes("style") = "width: 86%;"
+        ctrl.Attributes("class") = "Mandatory"
+        ctrl.Attributes("autocomplete") = "off"
+        ctrl.Attributes("tabindex") = "0"
+        ctrl.Attributes("onfocus") = "this.select();"
         Return ctrl
     End Function
 
     <Global.System.Diagnostics.DebuggerNonUserCodeAttribute()> _
     Private Function __BuildControl__control62() As System.Web.UI.HtmlControls.HtmlInputHidden
         Dim ctrl As System.Web.UI.HtmlControls.HtmlInputHidden
-        Dim ctrl1 As System.Web.UI.HtmlControls.HtmlInputHidden
-        ctrl1 = New System.Web.UI.HtmlControls.HtmlInputHidden
-        ctrl1.TemplateControl = Me
-        ctrl1.Attributes("type") = "hidden"
-        ctrl1.ID = "hidFooterBatchCode"
-        ctrl = ctrl1
+        ctrl = New System.Web.UI.HtmlControls.HtmlInputHidden
+        ctrl.TemplateControl = Me
+        ctrl.Attributes("type") = "hidden"
+        ctrl.ID = "hidFooterBatchCode"
         Return ctrl
     End Function
 
     <Global.System.Diagnostics.DebuggerNonUserCodeAttribute()> _
     Private Function __BuildControl__control63() As System.Web.UI.HtmlControls.HtmlInputHidden
         Dim ctrl As System.Web.UI.HtmlControls.HtmlInputHidden
-        Dim ctrl1 As System.Web.UI.HtmlControls.HtmlInputHidden
-        ctrl1 = New System.Web.UI.HtmlControls.HtmlInputHidden
-        ctrl1.TemplateControl = Me
-        ctrl1.Attributes("type") = "hidden"
-        ctrl1.ID = "hidFooterBatchCodeView"
-        ctrl = ctrl1
+        ctrl = New System.Web.UI.HtmlControls.HtmlInputHidden
+        ctrl.TemplateControl = Me
+        ctrl.Attributes("type") = "hidden"
+        ctrl.ID = "hidFooterBatchCodeView"
         Return ctrl
     End Function
 
     <Global.System.Diagnostics.DebuggerNonUserCodeAttribute()> _
     Private Function __BuildControl__control65() As System.Web.UI.WebControls.ListItem
-        Dim ctrl2 As System.Web.UI.WebControls.ListItem
         Dim ctrl As System.Web.UI.WebControls.ListItem
         ctrl = New System.Web.UI.WebControls.ListItem()
         ctrl.Value = "N"
         ctrl.Text = "No."
-        ctrl2 = ctrl
-        Return ctrl2
+        Return ctrl
     End Function
 
     <Global.System.Diagnostics.DebuggerNonUserCodeAttribute()> _
     Private Function __BuildControl__control66() As System.Web.UI.WebControls.ListItem
-        Dim ctrl2 As System.Web.UI.WebControls.ListItem
         Dim ctrl As System.Web.UI.WebControls.ListItem
         ctrl = New System.Web.UI.WebControls.ListItem()
         ctrl.Value = "S"
         ctrl.Text = "Pack"
-        ctrl2 = ctrl
-        Return ctrl2
+        Return ctrl
     End Function
 
     <Global.System.Diagnostics.DebuggerNonUserCodeAttribute()> _
     Private Function __BuildControl__control67() As System.Web.UI.WebControls.ListItem
-        Dim ctrl2 As System.Web.UI.WebControls.ListItem
         Dim ctrl As System.Web.UI.WebControls.ListItem
         ctrl = New System.Web.UI.WebControls.ListItem()
         ctrl.Value = "B"
         ctrl.Text = "Box"
-        ctrl2 = ctrl
-        Return ctrl2
+        Return ctrl
     End Function
 
     <Global.System.Diagnostics.DebuggerNonUserCodeAttribute()> _
     Private Function __BuildControl__control64() As System.Web.UI.HtmlControls.HtmlSelect
         Dim ctrl As System.Web.UI.HtmlControls.HtmlSelect
-        Dim ctrl12 As System.Web.UI.HtmlControls.HtmlSelect
-        ctrl12 = New System.Web.UI.HtmlControls.HtmlSelect
-        ctrl12.TemplateControl = Me
-        ctrl12.ID = "Sel_Unit"
-        ctrl12.Attributes("class") = "jumpFocusToNext input_allocate  Mandatory SelectUnit"
-        ctrl12.Attributes("style") = "width: 98%; height: 22px; font-size: 12px;"
+        ctrl = New System.Web.UI.HtmlControls.HtmlSelect
+        ctrl.TemplateControl = Me
+        ctrl.ID = "Sel_Unit"
+        ctrl.Attributes("class") = "jumpFocusToNext input_allocate  Mandatory SelectUnit"
+        ctrl.Attributes("style") = "width: 98%; height: 22px; font-size: 12px;"
         Dim ctrl13 As Global.System.Web.UI.WebControls.ListItem
         ctrl13 = Me.__BuildControl__control65
-        Dim __parser As System.Web.UI.IParserAccessor = ctrl12
+        Dim __parser As System.Web.UI.IParserAccessor = ctrl
         __parser.AddParsedSubObject(ctrl13)
         Dim ctrl14 As Global.System.Web.UI.WebControls.ListItem
         ctrl14 = Me.__BuildControl__control66
@@ -538,7 +497,6 @@ Partial Public Class pharmacystore_directstoreissue_aspx
         Dim ctrl15 As Global.System.Web.UI.WebControls.ListItem
         ctrl15 = Me.__BuildControl__control67
         __parser.AddParsedSubObject(ctrl15)
-        ctrl = ctrl12
         Return ctrl
     End Function
 
