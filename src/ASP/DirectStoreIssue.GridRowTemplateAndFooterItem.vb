@@ -235,160 +235,76 @@ Partial Public Class pharmacystore_directstoreissue_aspx
     <Global.System.Diagnostics.DebuggerNonUserCodeAttribute()> _
     Private Sub __BuildControl__control15(ByVal __ctrl As System.Web.UI.Control)
         Dim __parser As System.Web.UI.IParserAccessor = __ctrl
-        Dim ctrl21 As Global.System.Web.UI.DataBoundLiteralControl
-        ctrl21 = Me.__BuildControl__control16
-        __parser.AddParsedSubObject(ctrl21)
-        Dim ctrl22 As Global.System.Web.UI.HtmlControls.HtmlInputHidden
-        ctrl22 = Me.__BuildControl__control17
-        __parser.AddParsedSubObject(ctrl22)
+        __parser.AddParsedSubObject(Me.__BuildControl__control16)
+        __parser.AddParsedSubObject(Me.__BuildControl__control17)
         __parser.AddParsedSubObject(New System.Web.UI.LiteralControl(Global.Microsoft.VisualBasic.ChrW(13) & Global.Microsoft.VisualBasic.ChrW(10) & "                                    "))
-        Dim ctrl23 As Global.System.Web.UI.HtmlControls.HtmlInputHidden
-        ctrl23 = Me.__BuildControl__control18
-        __parser.AddParsedSubObject(ctrl23)
-        Dim ctrl24 As Global.System.Web.UI.DataBoundLiteralControl
-        ctrl24 = Me.__BuildControl__control19
-        __parser.AddParsedSubObject(ctrl24)
-        Dim ctrl25 As Global.System.Web.UI.HtmlControls.HtmlInputHidden
-        ctrl25 = Me.__BuildControl__control20
-        __parser.AddParsedSubObject(ctrl25)
+        __parser.AddParsedSubObject(Me.__BuildControl__control18)
+        __parser.AddParsedSubObject(Me.__BuildControl__control19)
+        __parser.AddParsedSubObject(Me.__BuildControl__control20)
         __parser.AddParsedSubObject(New System.Web.UI.LiteralControl(Global.Microsoft.VisualBasic.ChrW(13) & Global.Microsoft.VisualBasic.ChrW(10) & "                                    "))
-        Dim ctrl26 As Global.System.Web.UI.HtmlControls.HtmlInputHidden
-        ctrl26 = Me.__BuildControl__control21
-        __parser.AddParsedSubObject(ctrl26)
-        Dim ctrl27 As Global.System.Web.UI.DataBoundLiteralControl
-        ctrl27 = Me.__BuildControl__control22
-        __parser.AddParsedSubObject(ctrl27)
-        Dim ctrl28 As Global.System.Web.UI.HtmlControls.HtmlInputHidden
-        ctrl28 = Me.__BuildControl__control23
-        __parser.AddParsedSubObject(ctrl28)
-        Dim ctrl29 As Global.System.Web.UI.DataBoundLiteralControl
-        ctrl29 = Me.__BuildControl__control24
-        __parser.AddParsedSubObject(ctrl29)
-        Dim ctrl2 As Global.System.Web.UI.HtmlControls.HtmlInputHidden
-        ctrl2 = Me.__BuildControl__control25
-        __parser.AddParsedSubObject(ctrl2)
-        Dim ctrl3 As Global.System.Web.UI.DataBoundLiteralControl
-        ctrl3 = Me.__BuildControl__control26
-        __parser.AddParsedSubObject(ctrl3)
-        Dim ctrl4 As Global.System.Web.UI.HtmlControls.HtmlInputHidden
-        ctrl4 = Me.__BuildControl__control27
-        __parser.AddParsedSubObject(ctrl4)
-        Dim ctrl5 As Global.System.Web.UI.DataBoundLiteralControl
-        ctrl5 = Me.__BuildControl__control28
-        __parser.AddParsedSubObject(ctrl5)
-        Dim ctrl6 As Global.System.Web.UI.HtmlControls.HtmlInputHidden
-        ctrl6 = Me.__BuildControl__control29
-        __parser.AddParsedSubObject(ctrl6)
+        __parser.AddParsedSubObject(Me.__BuildControl__control21)
+        __parser.AddParsedSubObject(Me.__BuildControl__control22)
+        __parser.AddParsedSubObject(Me.__BuildControl__control23)
+        __parser.AddParsedSubObject(Me.__BuildControl__control24)
+        __parser.AddParsedSubObject(Me.__BuildControl__control25)
+        __parser.AddParsedSubObject(Me.__BuildControl__control26)
+        __parser.AddParsedSubObject(Me.__BuildControl__control27)
+        __parser.AddParsedSubObject(Me.__BuildControl__control28)
+        __parser.AddParsedSubObject(Me.__BuildControl__control29)
         __parser.AddParsedSubObject(New System.Web.UI.LiteralControl(Global.Microsoft.VisualBasic.ChrW(13) & Global.Microsoft.VisualBasic.ChrW(10) & "                                    "))
-        Dim ctrl7 As Global.System.Web.UI.HtmlControls.HtmlInputHidden
-        ctrl7 = Me.__BuildControl__control30
-        __parser.AddParsedSubObject(ctrl7)
-        Dim ctrl30 As Global.System.Web.UI.DataBoundLiteralControl
-        ctrl30 = Me.__BuildControl__control31
-        __parser.AddParsedSubObject(ctrl30)
-        Dim ctrl8 As Global.System.Web.UI.WebControls.ImageButton
-        ctrl8 = Me.__BuildControl__control32
-        __parser.AddParsedSubObject(ctrl8)
+        __parser.AddParsedSubObject(Me.__BuildControl__control30)
+        __parser.AddParsedSubObject(Me.__BuildControl__control31)
+        __parser.AddParsedSubObject(Me.__BuildControl__control32)
         __parser.AddParsedSubObject(New System.Web.UI.LiteralControl(Global.Microsoft.VisualBasic.ChrW(13) & Global.Microsoft.VisualBasic.ChrW(10) & "                                    "))
-        Dim ctrl9 As Global.System.Web.UI.WebControls.ImageButton
-        ctrl9 = Me.__BuildControl__control33
-        __parser.AddParsedSubObject(ctrl9)
+        __parser.AddParsedSubObject(Me.__BuildControl__control33)
         __parser.AddParsedSubObject(New System.Web.UI.LiteralControl(Global.Microsoft.VisualBasic.ChrW(13) & Global.Microsoft.VisualBasic.ChrW(10) & "                                    "))
-        Dim ctrl10 As Global.System.Web.UI.HtmlControls.HtmlInputHidden
-        ctrl10 = Me.__BuildControl__control34
-        __parser.AddParsedSubObject(ctrl10)
+        __parser.AddParsedSubObject(Me.__BuildControl__control34)
         __parser.AddParsedSubObject(New System.Web.UI.LiteralControl(Global.Microsoft.VisualBasic.ChrW(13) & Global.Microsoft.VisualBasic.ChrW(10) & "                                    "))
-        Dim ctrl11 As Global.System.Web.UI.HtmlControls.HtmlInputHidden
-        ctrl11 = Me.__BuildControl__control35
-        __parser.AddParsedSubObject(ctrl11)
+        __parser.AddParsedSubObject(Me.__BuildControl__control35)
         __parser.AddParsedSubObject(New System.Web.UI.LiteralControl(Global.Microsoft.VisualBasic.ChrW(13) & Global.Microsoft.VisualBasic.ChrW(10) & "                                    "))
-        Dim ctrl12 As Global.System.Web.UI.HtmlControls.HtmlInputHidden
-        ctrl12 = Me.__BuildControl__control36
-        __parser.AddParsedSubObject(ctrl12)
+        __parser.AddParsedSubObject(Me.__BuildControl__control36)
         __parser.AddParsedSubObject(New System.Web.UI.LiteralControl(Global.Microsoft.VisualBasic.ChrW(13) & Global.Microsoft.VisualBasic.ChrW(10) & "                                    "))
-        Dim ctrl13 As Global.System.Web.UI.HtmlControls.HtmlInputHidden
-        ctrl13 = Me.__BuildControl__control37
-        __parser.AddParsedSubObject(ctrl13)
+        __parser.AddParsedSubObject(Me.__BuildControl__control37)
         __parser.AddParsedSubObject(New System.Web.UI.LiteralControl(Global.Microsoft.VisualBasic.ChrW(13) & Global.Microsoft.VisualBasic.ChrW(10) & "                                    "))
-        Dim ctrl14 As Global.System.Web.UI.HtmlControls.HtmlInputHidden
-        ctrl14 = Me.__BuildControl__control38
-        __parser.AddParsedSubObject(ctrl14)
+        __parser.AddParsedSubObject(Me.__BuildControl__control38)
         __parser.AddParsedSubObject(New System.Web.UI.LiteralControl(Global.Microsoft.VisualBasic.ChrW(13) & Global.Microsoft.VisualBasic.ChrW(10) & "                                    "))
-        Dim ctrl15 As Global.System.Web.UI.HtmlControls.HtmlInputHidden
-        ctrl15 = Me.__BuildControl__control39
-        __parser.AddParsedSubObject(ctrl15)
+        __parser.AddParsedSubObject(Me.__BuildControl__control39)
         __parser.AddParsedSubObject(New System.Web.UI.LiteralControl(Global.Microsoft.VisualBasic.ChrW(13) & Global.Microsoft.VisualBasic.ChrW(10) & "                                    "))
-        Dim ctrl16 As Global.System.Web.UI.HtmlControls.HtmlInputHidden
-        ctrl16 = Me.__BuildControl__control40
-        __parser.AddParsedSubObject(ctrl16)
+        __parser.AddParsedSubObject(Me.__BuildControl__control40)
         __parser.AddParsedSubObject(New System.Web.UI.LiteralControl(Global.Microsoft.VisualBasic.ChrW(13) & Global.Microsoft.VisualBasic.ChrW(10) & "                                    "))
-        Dim ctrl17 As Global.System.Web.UI.HtmlControls.HtmlInputHidden
-        ctrl17 = Me.__BuildControl__control41
-        __parser.AddParsedSubObject(ctrl17)
+        __parser.AddParsedSubObject(Me.__BuildControl__control41)
         __parser.AddParsedSubObject(New System.Web.UI.LiteralControl(Global.Microsoft.VisualBasic.ChrW(13) & Global.Microsoft.VisualBasic.ChrW(10) & "                                    "))
-        Dim ctrl18 As Global.System.Web.UI.HtmlControls.HtmlInputHidden
-        ctrl18 = Me.__BuildControl__control42
-        __parser.AddParsedSubObject(ctrl18)
+        __parser.AddParsedSubObject(Me.__BuildControl__control42)
         __parser.AddParsedSubObject(New System.Web.UI.LiteralControl(Global.Microsoft.VisualBasic.ChrW(13) & Global.Microsoft.VisualBasic.ChrW(10) & "                                    "))
-        Dim ctrl19 As Global.System.Web.UI.HtmlControls.HtmlInputHidden
-        ctrl19 = Me.__BuildControl__control43
-        __parser.AddParsedSubObject(ctrl19)
+        __parser.AddParsedSubObject(Me.__BuildControl__control43)
         __parser.AddParsedSubObject(New System.Web.UI.LiteralControl(Global.Microsoft.VisualBasic.ChrW(13) & Global.Microsoft.VisualBasic.ChrW(10) & "                                    "))
-        Dim ctrl20 As Global.System.Web.UI.HtmlControls.HtmlInputHidden
-        ctrl20 = Me.__BuildControl__control44
-        __parser.AddParsedSubObject(ctrl20)
+        __parser.AddParsedSubObject(Me.__BuildControl__control44)
         __parser.AddParsedSubObject(New System.Web.UI.LiteralControl(Global.Microsoft.VisualBasic.ChrW(13) & Global.Microsoft.VisualBasic.ChrW(10) & "                                    "))
-        Dim ctrl31 As Global.System.Web.UI.HtmlControls.HtmlInputHidden
-        ctrl31 = Me.__BuildControl__control45
-        __parser.AddParsedSubObject(ctrl31)
+        __parser.AddParsedSubObject(Me.__BuildControl__control45)
         __parser.AddParsedSubObject(New System.Web.UI.LiteralControl(Global.Microsoft.VisualBasic.ChrW(13) & Global.Microsoft.VisualBasic.ChrW(10) & "                                    "))
-        Dim ctrl32 As Global.System.Web.UI.HtmlControls.HtmlInputHidden
-        ctrl32 = Me.__BuildControl__control46
-        __parser.AddParsedSubObject(ctrl32)
+        __parser.AddParsedSubObject(Me.__BuildControl__control46)
         __parser.AddParsedSubObject(New System.Web.UI.LiteralControl(Global.Microsoft.VisualBasic.ChrW(13) & Global.Microsoft.VisualBasic.ChrW(10) & "                                    "))
-        Dim ctrl33 As Global.System.Web.UI.HtmlControls.HtmlInputHidden
-        ctrl33 = Me.__BuildControl__control47
-        __parser.AddParsedSubObject(ctrl33)
+        __parser.AddParsedSubObject(Me.__BuildControl__control47)
         __parser.AddParsedSubObject(New System.Web.UI.LiteralControl(Global.Microsoft.VisualBasic.ChrW(13) & Global.Microsoft.VisualBasic.ChrW(10) & "                                    "))
-        Dim ctrl34 As Global.System.Web.UI.HtmlControls.HtmlInputHidden
-        ctrl34 = Me.__BuildControl__control48
-        __parser.AddParsedSubObject(ctrl34)
+        __parser.AddParsedSubObject(Me.__BuildControl__control48)
         __parser.AddParsedSubObject(New System.Web.UI.LiteralControl(Global.Microsoft.VisualBasic.ChrW(13) & Global.Microsoft.VisualBasic.ChrW(10) & "                                    "))
-        Dim ctrl35 As Global.System.Web.UI.HtmlControls.HtmlInputHidden
-        ctrl35 = Me.__BuildControl__control49
-        __parser.AddParsedSubObject(ctrl35)
+        __parser.AddParsedSubObject(Me.__BuildControl__control49)
         __parser.AddParsedSubObject(New System.Web.UI.LiteralControl(Global.Microsoft.VisualBasic.ChrW(13) & Global.Microsoft.VisualBasic.ChrW(10) & "                                    "))
-        Dim ctrl36 As Global.System.Web.UI.HtmlControls.HtmlInputHidden
-        ctrl36 = Me.__BuildControl__control50
-        __parser.AddParsedSubObject(ctrl36)
+        __parser.AddParsedSubObject(Me.__BuildControl__control50)
         __parser.AddParsedSubObject(New System.Web.UI.LiteralControl(Global.Microsoft.VisualBasic.ChrW(13) & Global.Microsoft.VisualBasic.ChrW(10) & "                                    "))
-        Dim ctrl37 As Global.System.Web.UI.HtmlControls.HtmlInputHidden
-        ctrl37 = Me.__BuildControl__control51
-        __parser.AddParsedSubObject(ctrl37)
+        __parser.AddParsedSubObject(Me.__BuildControl__control51)
         __parser.AddParsedSubObject(New System.Web.UI.LiteralControl(Global.Microsoft.VisualBasic.ChrW(13) & Global.Microsoft.VisualBasic.ChrW(10) & "                                    "))
-        Dim ctrl38 As Global.System.Web.UI.HtmlControls.HtmlInputHidden
-        ctrl38 = Me.__BuildControl__control52
-        __parser.AddParsedSubObject(ctrl38)
+        __parser.AddParsedSubObject(Me.__BuildControl__control52)
         __parser.AddParsedSubObject(New System.Web.UI.LiteralControl(Global.Microsoft.VisualBasic.ChrW(13) & Global.Microsoft.VisualBasic.ChrW(10) & "                                    "))
-        Dim ctrl39 As Global.System.Web.UI.HtmlControls.HtmlInputHidden
-        ctrl39 = Me.__BuildControl__control53
-        __parser.AddParsedSubObject(ctrl39)
+        __parser.AddParsedSubObject(Me.__BuildControl__control53)
         __parser.AddParsedSubObject(New System.Web.UI.LiteralControl(Global.Microsoft.VisualBasic.ChrW(13) & Global.Microsoft.VisualBasic.ChrW(10) & "                                    "))
-        Dim ctrl40 As Global.System.Web.UI.HtmlControls.HtmlInputHidden
-        ctrl40 = Me.__BuildControl__control54
-        __parser.AddParsedSubObject(ctrl40)
+        __parser.AddParsedSubObject(Me.__BuildControl__control54)
         __parser.AddParsedSubObject(New System.Web.UI.LiteralControl(Global.Microsoft.VisualBasic.ChrW(13) & Global.Microsoft.VisualBasic.ChrW(10) & "                                    "))
-        Dim ctrl41 As Global.System.Web.UI.HtmlControls.HtmlInputHidden
-        ctrl41 = Me.__BuildControl__control55
-        __parser.AddParsedSubObject(ctrl41)
+        __parser.AddParsedSubObject(Me.__BuildControl__control55)
         __parser.AddParsedSubObject(New System.Web.UI.LiteralControl(Global.Microsoft.VisualBasic.ChrW(13) & Global.Microsoft.VisualBasic.ChrW(10) & "                                    "))
-        Dim ctrl42 As Global.System.Web.UI.HtmlControls.HtmlInputHidden
-        ctrl42 = Me.__BuildControl__control56
-        __parser.AddParsedSubObject(ctrl42)
+        __parser.AddParsedSubObject(Me.__BuildControl__control56)
         __parser.AddParsedSubObject(New System.Web.UI.LiteralControl(Global.Microsoft.VisualBasic.ChrW(13) & Global.Microsoft.VisualBasic.ChrW(10) & "                                    "))
-        Dim ctrl43 As Global.System.Web.UI.HtmlControls.HtmlInputHidden
-        ctrl43 = Me.__BuildControl__control57
-        __parser.AddParsedSubObject(ctrl43)
+        __parser.AddParsedSubObject(Me.__BuildControl__control57)
         __parser.AddParsedSubObject(New System.Web.UI.LiteralControl(Global.Microsoft.VisualBasic.ChrW(13) & Global.Microsoft.VisualBasic.ChrW(10) & "                                </td>" & Global.Microsoft.VisualBasic.ChrW(13) & Global.Microsoft.VisualBasic.ChrW(10) & "                            </tr>" & Global.Microsoft.VisualBasic.ChrW(13) & Global.Microsoft.VisualBasic.ChrW(10) & "                        "))
     End Sub
 
@@ -487,16 +403,10 @@ Partial Public Class pharmacystore_directstoreissue_aspx
         ctrl.ID = "Sel_Unit"
         ctrl.Attributes("class") = "jumpFocusToNext input_allocate  Mandatory SelectUnit"
         ctrl.Attributes("style") = "width: 98%; height: 22px; font-size: 12px;"
-        Dim ctrl13 As Global.System.Web.UI.WebControls.ListItem
-        ctrl13 = Me.__BuildControl__control65
         Dim __parser As System.Web.UI.IParserAccessor = ctrl
-        __parser.AddParsedSubObject(ctrl13)
-        Dim ctrl14 As Global.System.Web.UI.WebControls.ListItem
-        ctrl14 = Me.__BuildControl__control66
-        __parser.AddParsedSubObject(ctrl14)
-        Dim ctrl15 As Global.System.Web.UI.WebControls.ListItem
-        ctrl15 = Me.__BuildControl__control67
-        __parser.AddParsedSubObject(ctrl15)
+        __parser.AddParsedSubObject(Me.__BuildControl__control65)
+        __parser.AddParsedSubObject(Me.__BuildControl__control66)
+        __parser.AddParsedSubObject(Me.__BuildControl__control67)
         Return ctrl
     End Function
 
